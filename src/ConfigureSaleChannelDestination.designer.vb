@@ -1,0 +1,6 @@
+Imports GUIDta.ConfigurationService
+
+Partial Class ConfigureSaleChannelDestination
+    Inherits FUsageAssignment
+
+End Class
