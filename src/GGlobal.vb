@@ -8,22 +8,26 @@ Imports GUI
 Imports GSDControl
 Imports GGCardSystem
 
+''' <summary>
+''' Process-wide shared instances. GGUIDTA.Init or InitForMonitoring assigns them, so they stay
+''' Nothing until one of those runs.
+''' </summary>
 Module GGlobal
 
-    Friend GBasicGBGlobal_definst As GBasic.GBGlobal
-    Friend GDataGDGlobal_definst As GData.GDGlobal
-    Friend GDeviceGDevGlobal_definst As GDevice.GDevGlobal
-    Friend GUIGUIGlobal_definst As GUI.GUIGlobal
-    Friend GSafeGSGlobal_definst As GSafe.GSGlobal
-    Friend GSDControlGSDGlobal_definst As GSDControl.GSDGlobal
-    Friend GGPLApplication_definst As GPLApplication.GGPLApplication
-    Friend MyGGCardSystem As GGCardSystem.GCSGlobal
+    Public GBasicGBGlobal_definst As GBasic.GBGlobal
+    Public GDataGDGlobal_definst As GData.GDGlobal
+    Public GDeviceGDevGlobal_definst As GDevice.GDevGlobal
+    Public GUIGUIGlobal_definst As GUI.GUIGlobal
+    Public GSafeGSGlobal_definst As GSafe.GSGlobal
+    Public GSDControlGSDGlobal_definst As GSDControl.GSDGlobal
+    Public GGPLApplication_definst As GPLApplication.GGPLApplication
+    Public MyGGCardSystem As GGCardSystem.GCSGlobal
 
     Public UI As GGUIDTA
 
-    Public MMessage As GMMessage
+    Public MMessage As GBasic.GMMessage
     Public Config As GBasic.GConfig
-    Public MHelp As GMHelp
+    Public MHelp As GBasic.GMHelp
     Public DTAConfig As GDta.GConfig ' configuration Guidta (identique pour toutes les sociétés)
 
     Public DTAVersion As String

@@ -1046,6 +1046,26 @@ Friend Class frmConfig
         If Not Me.InitHS2Conf Then MsgBox(GetMessage(frmConfig.EfrmConfig.EMsgBadConf), MsgBoxStyle.Exclamation, Me.Text)
     End Sub
 
+    ''' <summary>
+    ''' Asks the HS2 system at the host and port typed on the HS2 tab for its issuer, receiver and
+    ''' day change, and puts them in the dialog. False, with nothing changed, when the host or the
+    ''' port is empty or the HS2 system does not answer.
+    ''' </summary>
+    Private Function InitHS2Conf() As Boolean
+        Dim issuerId, receiverId As Integer
+        Dim dayChange As Date
+
+        If txtHostName.Text = "" Or txtPortNumber.Text = "" Then Return False
+        If Not GSDControl.GAccessControl.CurrentAccessControl.GetHS2Config(txtHostName.Text, CInt(txtPortNumber.Text), issuerId, receiverId, dayChange).Value Then Return False
+
+        ' issuer and receiver are not shown; OK stores them in the new GHS2Config.
+        issuer = issuerId
+        receiver = receiverId
+        mskDayChange.Text = VB6.Format(dayChange, "hh:nn")
+        Modify = True
+        Return True
+    End Function
+
     Private Sub gcmbAddPay2Attribute_Change(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles gcmbAddPay2Attribute.Change
         Modify = True
     End Sub

@@ -80,7 +80,7 @@ Inherits System.Windows.Forms.Form
     End Sub
 
     Private Function GetMessage(ByVal code As EfrmSaleGeneration) As String
-        Return (GGlobal.MMessage.FindMessage(GMessage.EGSModules.EGSmoduleMainFrame, CShort(code)))
+        Return (GGlobal.MMessage.FindMessage(GBasic.GMessage.EGSModules.EGSmoduleMainFrame, CShort(code)))
     End Function
 
     Private Sub frmWorking_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated

@@ -73,6 +73,69 @@ Namespace ConfigurationService
         '''<remarks/>
         Public Event GetAssignedCatalogsOfDestinationCatalogCompleted As GetAssignedCatalogsOfDestinationCatalogCompletedEventHandler
         
+        '''<remarks/>
+        Public Event SetAssignedSalesChannelsOfDestinationCompleted As SetAssignedSalesChannelsOfDestinationCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event GetAssignedSalesChannelsOfDestinationCompleted As GetAssignedSalesChannelsOfDestinationCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event SetAssignedContractorsOfDestinationCompleted As SetAssignedContractorsOfDestinationCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event GetAssignedContractorsOfDestinationCompleted As GetAssignedContractorsOfDestinationCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event SetAssignedSalesChannelsOfOrganizationCompleted As SetAssignedSalesChannelsOfOrganizationCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event GetAssignedSalesChannelsOfOrganizationCompleted As GetAssignedSalesChannelsOfOrganizationCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event SetAssignedContractorsOfOrganizationCompleted As SetAssignedContractorsOfOrganizationCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event GetAssignedContractorsOfOrganizationCompleted As GetAssignedContractorsOfOrganizationCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event SaveUserCompleted As SaveUserCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event GetUserCompleted As GetUserCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event GetUsersCompleted As GetUsersCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event DeleteUserCompleted As DeleteUserCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event SaveChipTypeCompleted As SaveChipTypeCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event GetChipTypeCompleted As GetChipTypeCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event GetChipTypesCompleted As GetChipTypesCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event DeleteChipTypeCompleted As DeleteChipTypeCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event SaveIdentificationIssuerCompleted As SaveIdentificationIssuerCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event GetIdentificationIssuerCompleted As GetIdentificationIssuerCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event GetIdentificationIssuersCompleted As GetIdentificationIssuersCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event SaveSalesChannelCompleted As SaveSalesChannelCompletedEventHandler
+        
+        '''<remarks/>
+        Public Event GetSalesChannelCompleted As GetSalesChannelCompletedEventHandler
+        
     End Class
     
 End Namespace

@@ -1,0 +1,47 @@
+Option Strict Off
+Option Explicit On
+
+''' <summary>
+''' Typed wrapper of the report of the list of the orders shown in the follow-up grid (OrderViewListDataSet.OrderView).
+''' FrmOrderFollowUp fills its data set, title, text objects and shows it through GReportViewer.
+''' </summary>
+Public Class OrderViewListReport
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+  ''' <summary>
+  ''' Fixed value. Anything assigned is ignored.
+  ''' </summary>
+  Public Overrides Property ResourceName() As String
+    Get
+      Return "OrderViewListReport.rpt"
+    End Get
+    Set(ByVal value As String)
+      ' Do nothing
+    End Set
+  End Property
+
+  ''' <summary>
+  ''' Fixed value. Anything assigned is ignored.
+  ''' </summary>
+  Public Overrides Property NewGenerator() As Boolean
+    Get
+      Return True
+    End Get
+    Set(ByVal value As Boolean)
+      ' Do nothing
+    End Set
+  End Property
+
+  ''' <summary>
+  ''' Namespace-qualified name of the report. Fixed value; anything assigned is ignored.
+  ''' </summary>
+  Public Overrides Property FullResourceName() As String
+    Get
+      Return "GUIDta.OrderViewListReport.rpt"
+    End Get
+    Set(ByVal value As String)
+      'Do nothing
+    End Set
+  End Property
+
+End Class

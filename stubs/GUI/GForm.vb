@@ -1,0 +1,39 @@
+' Stand-in for the GUI library's form helpers (not the real library): the window caption and the
+' status bar of a main window.
+Namespace GUI
+
+    Public Class GForm
+
+        Public Frm As Form
+
+        ' Caption: application title - company - user [- text].
+        Public Sub Title(ByVal application As GPLApplication.ApplicationEnum, ByVal company As String, ByVal user As String, ByVal text As String)
+            Dim caption As String = GGUI.ApplicationTitle(application) & " - " & company & " - " & user
+            If text <> "" Then caption &= " - " & text
+            Frm.Text = caption
+        End Sub
+
+    End Class
+
+    Public Class GStatusBar
+
+        Private ReadOnly Bar As StatusBar
+
+        Public Sub New(ByVal bar As StatusBar)
+            Me.Bar = bar
+            Me.Bar.Text = ""
+        End Sub
+
+        ' The text the bar shows.
+        Public Property Text As String
+            Get
+                Return Bar.Text
+            End Get
+            Set(ByVal value As String)
+                Bar.Text = value
+            End Set
+        End Property
+
+    End Class
+
+End Namespace

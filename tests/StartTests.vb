@@ -1,0 +1,39 @@
+Imports GUIDta
+
+Public Class StartTests
+
+    Private Shared Function TryLogin(ByVal company As String, ByVal user As String, ByVal password As String, ByRef dialogs As List(Of String)) As frmConnect
+        Dim unused As String = TestHome.Folder
+        Dim form As New frmConnect
+        form.Show()
+        TestHome.Invoke(form, "loadGcmbCompany")
+        form.GcmbCompany.BoundText = company
+        form.mskUserCode.Text = user
+        form.mskPassword.Text = password
+        dialogs = TestHome.AnswerDialogs(Sub() form.cmdOK.PerformClick())
+        Return form
+    End Function
+
+    <Fact> Public Sub RightPasswordLogsIn()
+        Dim dialogs As List(Of String) = Nothing
+        Dim form As frmConnect = TryLogin("01", "USER1", "user01", dialogs)
+        Assert.Empty(dialogs)
+        Assert.True(form.IsDisposed)
+        Assert.Equal(DialogResult.OK, form.DialogResult)
+        Assert.Equal("Ugo", GGlobal.UI.Cashier.Name.Value)
+        Assert.Equal("Demo Mountain Lifts", GGlobal.UI.Company.Name.Value)
+    End Sub
+
+    <Theory>
+    <InlineData("USER1", "wrong1")>
+    <InlineData("NOBODY", "user01")>
+    <InlineData("USER2", "user02")>
+    Public Sub LoginIsRefused(ByVal user As String, ByVal password As String)
+        Dim dialogs As List(Of String) = Nothing
+        Dim form As frmConnect = TryLogin("01", user, password, dialogs)
+        Assert.Single(dialogs)
+        Assert.False(form.IsDisposed)
+        form.Close()
+        Assert.Equal(DialogResult.Cancel, form.DialogResult)
+    End Sub
+End Class

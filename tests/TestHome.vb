@@ -1,0 +1,46 @@
+Imports System.IO
+Imports System.Reflection
+
+' The program started as in Configuration mode, on a home prepared by stubs/make-home.sh.
+Public Class TestHome
+    Public Shared ReadOnly Folder As String = Prepare()
+
+    Private Shared Function Prepare() As String
+        Dim repo As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
+        Dim home As String = Path.Combine(Path.GetTempPath(), "guidta-test-" & Process.GetCurrentProcess().Id)
+        Dim prep As Process = Process.Start(New ProcessStartInfo("bash", """" & Path.Combine(repo, "stubs", "make-home.sh") & """ """ & home & """") With {.UseShellExecute = False})
+        prep.WaitForExit()
+        Environment.SetEnvironmentVariable("GUIDTA_HOME", home)
+        GUIDta.GGlobal.UI = New GUIDta.GGUIDTA
+        GUIDta.GGlobal.UI.RunningMode = GUIDta.GGUIDTA.RunningModeEnum.Configuration
+        If Not GUIDta.GGlobal.UI.Init(False) Then Throw New InvalidOperationException(GBasic.GError.Current.ToString())
+        Return home
+    End Function
+
+    Public Shared Function Invoke(ByVal target As Object, ByVal method As String, ByVal ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args)
+    End Function
+
+    ' Runs the action; every dialog it opens (message box, prompt) is answered with the given button
+    ' and its texts are returned.
+    Public Shared Function AnswerDialogs(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim known As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       If f.Modal AndAlso Not known.Contains(f) Then
+                                           seen.Add(f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
+                                           f.DialogResult = answer
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Stop()
+        End Try
+        Return seen
+    End Function
+End Class
