@@ -151,11 +151,11 @@ End Enum
         ToolStripSeparator2.Visible = UI.RunningMode = GGUIDTA.RunningModeEnum.Monitoring
 
         Dim ExeName As String
-        ' If argv(0) contains no backslash, Substring raises an error that is skipped. File.Exists
+        ' If argv(0) contains no backslash or slash, Substring raises an error that is skipped. File.Exists
         ' then tests a path that does not exist and returns False.
         On Error Resume Next
         ExeName = System.Environment.GetCommandLineArgs(0)
-        ExeName = ExeName.Substring(0, ExeName.LastIndexOf(CChar("\")))
+        ExeName = ExeName.Substring(0, ExeName.LastIndexOfAny("\/".ToCharArray()))
         mnuTestContractor.Enabled = File.Exists(ExeName & "\GUIDTATestContractor.exe")
         On Error GoTo 0
         If Not UI.Cashier.IsAdmin() Then
@@ -272,7 +272,7 @@ End Enum
         ' The tool is looked for beside the running executable, the same path that frmMain_Load
         ' checks before enabling this item.
         ExeName = System.Environment.GetCommandLineArgs(0)
-        ExeName = ExeName.Substring(0, ExeName.LastIndexOf(CChar("\")))
+        ExeName = ExeName.Substring(0, ExeName.LastIndexOfAny("\/".ToCharArray()))
         proc.StartInfo.FileName = ExeName & "\GUIDTATestContractor.exe"
         argument = ""
         ' Each contract adds exactly four arguments in this order: ClientID, Login, Password,

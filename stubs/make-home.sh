@@ -4,7 +4,7 @@
 set -euo pipefail
 home="$1"
 repo="$(cd "$(dirname "$0")/.." && pwd)"
-mkdir -p "$home"/INI "$home"/Message "$home"/Database "$home"/log "$home"/Log "$home"/History "$home"/Help
+mkdir -p "$home"/INI "$home"/Message "$home"/Database "$home"/log "$home"/History "$home"/Help
 cp -r "$repo"/src/Home/INI "$repo"/src/Home/Message "$repo"/src/Home/Help "$home"/
 [ -d "$repo"/stubs/Home ] && cp -r "$repo"/stubs/Home/. "$home"/
 rm -f "$home"/Database/GUIDta.db

@@ -1,6 +1,9 @@
 Imports System.IO
 Imports System.Reflection
 
+' The program's state is process-wide (GGlobal), so the tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ' The program started as in Configuration mode, on a home prepared by stubs/make-home.sh.
 Public Class TestHome
     Public Shared ReadOnly Folder As String = Prepare()
@@ -16,6 +19,19 @@ Public Class TestHome
         If Not GUIDta.GGlobal.UI.Init(False) Then Throw New InvalidOperationException(GBasic.GError.Current.ToString())
         Return home
     End Function
+
+    ' The login that frmConnect makes (tested in StartTests), then the company's DTA config as main reads it.
+    Public Shared Sub LoginAs(ByVal company As String, ByVal user As String, ByVal password As String)
+        Dim unused As String = Folder
+        Dim UI As GUIDta.GGUIDTA = GUIDta.GGlobal.UI
+        UI.Company.Code.Value = company
+        UI.Cashier.Code.Value = user
+        If Not (GUIDta.GGlobal.GDataGDGlobal_definst.GD.FindCompany(UI.Company.Code, UI.Company) AndAlso
+                GUIDta.GGlobal.GDataGDGlobal_definst.GD.Connect(UI.Company.Code, UI.Cashier.Code, New GBasic.GBString(password), True, UI.Cashier, New GData.GCashDesk)) Then
+            Throw New InvalidOperationException(GBasic.GError.Current.ToString())
+        End If
+        GDta.GGDta.GetConfig(UI.Company.Code, GUIDta.GGlobal.DTAConfig)
+    End Sub
 
     Public Shared Function Invoke(ByVal target As Object, ByVal method As String, ByVal ParamArray args() As Object) As Object
         Return target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args)

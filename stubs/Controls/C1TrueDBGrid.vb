@@ -383,7 +383,9 @@ Namespace C1.Win.C1TrueDBGrid
                 Return mColumn.Width
             End Get
             Set(ByVal value As Integer)
-                mColumn.Width = value
+                ' A DataGridView column is at least 2 pixels wide.
+                If value < mColumn.MinimumWidth Then mColumn.MinimumWidth = Math.Max(value, 2)
+                mColumn.Width = Math.Max(value, 2)
             End Set
         End Property
 
@@ -646,9 +648,14 @@ Namespace C1.Win.C1TrueDBGrid
             mMoving = True
             MyBase.DataSource = Nothing
             MyBase.DataSource = mDataSource
-            mMoving = False
             ApplyExtendRightColumn()
-            If position >= 0 AndAlso position < Rows.Count Then Bookmark = position Else mPosition = If(CurrentCell Is Nothing, 0, CurrentCell.RowIndex)
+            ' New rows: nothing selected, the current row kept where it still exists (else the first),
+            ' and one RowColChange for it.
+            ClearSelection()
+            If position < 0 OrElse position >= Rows.Count Then position = 0
+            If Rows.Count > 0 Then Bookmark = position Else mPosition = 0
+            mMoving = False
+            If Rows.Count > 0 Then RaiseEvent RowColChange(Me, New RowColChangeEventArgs(-1, -1))
         End Sub
 
         Public Property Bookmark As Integer
@@ -810,12 +817,20 @@ Namespace C1.Win.C1TrueDBGrid
             Set(ByVal value As Boolean)
                 mColumnFooters = value
                 If value AndAlso mFooter Is Nothing AndAlso Parent IsNot Nothing Then
-                    mFooter = New Panel With {.Height = RowTemplate.Height + 4, .BackColor = SystemColors.Control}
-                    Height -= mFooter.Height
-                    mFooter.SetBounds(Left, Bottom, Width, mFooter.Height)
-                    mFooter.Anchor = (Anchor And Not AnchorStyles.Top) Or If((Anchor And AnchorStyles.Bottom) = 0, AnchorStyles.Top, AnchorStyles.None)
+                    ' The grid moves into a panel that takes its place, with the footer line docked below it.
+                    Dim host As New Panel With {.Bounds = Bounds, .Dock = Dock, .Anchor = Anchor, .Margin = Margin}
+                    Dim container As Control = Parent
+                    Dim table As TableLayoutPanel = TryCast(container, TableLayoutPanel)
+                    Dim cell As TableLayoutPanelCellPosition = If(table Is Nothing, Nothing, table.GetPositionFromControl(Me))
+                    Dim index As Integer = container.Controls.GetChildIndex(Me)
+                    container.Controls.Remove(Me)
+                    If table IsNot Nothing Then table.Controls.Add(host, cell.Column, cell.Row) Else container.Controls.Add(host)
+                    container.Controls.SetChildIndex(host, index)
+                    Dock = DockStyle.Fill
+                    mFooter = New Panel With {.Height = RowTemplate.Height + 4, .Dock = DockStyle.Bottom, .BackColor = SystemColors.Control}
                     AddHandler mFooter.Paint, AddressOf PaintFooter
-                    Parent.Controls.Add(mFooter)
+                    host.Controls.Add(Me)
+                    host.Controls.Add(mFooter)
                 End If
                 If mFooter IsNot Nothing Then mFooter.Visible = value
             End Set

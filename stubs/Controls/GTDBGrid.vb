@@ -43,7 +43,7 @@ Namespace GUI
             Refresh()
         End Sub
 
-        ' Runs Req again and rebinds the rows; the selection starts empty.
+        ' Runs Req again and rebinds the rows (the grid starts with an empty selection).
         Public Sub Refresh()
             mList.DataSource = GData.GDatabase.GetTable(Req)
             mRowCount = -1
@@ -53,7 +53,6 @@ Namespace GUI
                     mList.Columns(i).AutoSizeMode = If(i = extend, DataGridViewAutoSizeColumnMode.Fill, DataGridViewAutoSizeColumnMode.NotSet)
                 Next
             End If
-            mList.ClearSelection()
         End Sub
 
         ' The bookmarks of the selected rows of List.

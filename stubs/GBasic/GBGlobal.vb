@@ -38,13 +38,15 @@ Namespace GBasic
             End Get
         End Property
 
+        Private mShowInitErrors As Boolean
+
         ' Every path lies under the home folder; [Parameters] Language of the home INI gives the language.
-        ' With showError, a failure is also shown to the user.
+        ' With showError, start-up errors (this one's and ErrorInitMessage's) are also shown to the user.
         Public Function Init(ByVal showError As Boolean) As Boolean
             Dim home As String = GHome.Folder
+            mShowInitErrors = showError
             If String.IsNullOrEmpty(home) OrElse Not Directory.Exists(home) Then
                 ErrorInitMessage("Home folder not found (environment variable GUIDTA_HOME): " & home, "GGBasic", "Init", "")
-                If showError Then MsgBox(GError.Current.message.Message, MsgBoxStyle.Critical)
                 Return False
             End If
             home = home.TrimEnd("\"c, "/"c)
@@ -65,8 +67,12 @@ Namespace GBasic
             Return Init(False)
         End Function
 
+        ' Records a start-up failure in the shared error, the error left before it as its details, and
+        ' shows both when Init was asked to.
         Public Sub ErrorInitMessage(ByVal text As String, ByVal className As String, ByVal method As String, ByVal info As String)
-            GError.Current.InitWithString(text, GDeclaration.EErrorLevel.ELError, className, method, info)
+            Dim cause As String = GError.Current.message.Message
+            GError.Current.InitWithString(text, GDeclaration.EErrorLevel.ELError, className, method, info, "", 0, cause)
+            If mShowInitErrors Then MsgBox(text & If(cause <> "", Environment.NewLine & cause, ""), MsgBoxStyle.Critical)
         End Sub
 
         ' Same text on every run from this machine and user.

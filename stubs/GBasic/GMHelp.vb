@@ -18,7 +18,7 @@ Namespace GBasic
                 GBasicCS.Tool.OpenWithViewer(FileName)
                 Return True
             Catch ex As Exception
-                GError.Current.InitWithString(ex.Message, GDeclaration.EErrorLevel.EError, "GMHelp", "Display", FileName)
+                GError.Current.InitWithString(ex.Message, GDeclaration.EErrorLevel.EError, "GMHelp", "Display")
                 MsgBox(GError.Current.ToString(), MsgBoxStyle.Exclamation)
                 Return False
             End Try

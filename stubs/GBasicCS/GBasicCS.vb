@@ -66,12 +66,21 @@ Namespace GBasicCS
             OpenWithViewer(path)
         End Sub
 
-        ' Process.Start with the file on Windows, xdg-open elsewhere; "\" becomes "/" off Windows.
+        ' Process.Start with the file on Windows, xdg-open elsewhere ("\" becomes "/"); an xdg-open
+        ' that soon ends in failure (no viewer found) raises the error.
         Public Shared Sub OpenWithViewer(ByVal path As String)
             If Environment.OSVersion.Platform = PlatformID.Win32NT Then
                 Process.Start(path)
-            Else
-                Process.Start("xdg-open", """" & path.Replace("\"c, "/"c) & """")
+                Return
+            End If
+            Dim viewer As Process
+            Try
+                viewer = Process.Start("xdg-open", """" & path.Replace("\"c, "/"c) & """")
+            Catch ex As ComponentModel.Win32Exception
+                Throw New InvalidOperationException("Cannot open " & path & ": xdg-open not available (" & ex.Message & ")", ex)
+            End Try
+            If viewer.WaitForExit(3000) AndAlso viewer.ExitCode <> 0 Then
+                Throw New InvalidOperationException("Cannot open " & path & ": no viewer found (xdg-open exit code " & viewer.ExitCode & ")")
             End If
         End Sub
 

@@ -20,21 +20,26 @@ Namespace GUI
             Name = "GReportViewer"
         End Sub
 
-        ' Writes the report to <home>\log\Reports\<report>.txt and opens it or prints it.
+        ' Writes the report to <home>\log\Reports\<report>.txt and opens it, or prints it (Windows);
+        ' a failure is shown to the user.
         Public Sub Print(ByVal destination As DestinationEnum, ByVal printerSettings As Object)
-            Dim folder As String = Path.Combine(Path.Combine(If(GBasic.GHome.Folder, ""), "log"), "Reports")
-            Directory.CreateDirectory(folder)
-            Dim fileName As String = Path.Combine(folder, Report.GetType().Name & ".txt")
-            Report.ExportToText(fileName)
+            Try
+                Dim folder As String = Path.Combine(Path.Combine(If(GBasic.GHome.Folder, ""), "log"), "Reports")
+                Directory.CreateDirectory(folder)
+                Dim fileName As String = Path.Combine(folder, Report.GetType().Name & ".txt")
+                Report.ExportToText(fileName)
 
-            If destination = DestinationEnum.EPrinter Then
-                Dim info As New ProcessStartInfo(fileName)
-                info.Verb = "print"
-                info.UseShellExecute = True
-                Process.Start(info)
-            Else
-                GBasicCS.Tool.ShowTextFileInBrowser(fileName)
-            End If
+                If destination = DestinationEnum.EPrinter AndAlso Environment.OSVersion.Platform = PlatformID.Win32NT Then
+                    Dim info As New ProcessStartInfo(fileName)
+                    info.Verb = "print"
+                    info.UseShellExecute = True
+                    Process.Start(info)
+                Else
+                    GBasicCS.Tool.ShowTextFileInBrowser(fileName)
+                End If
+            Catch ex As Exception
+                GErrorMessage.DisplaySingleMessage(ex.Message)
+            End Try
         End Sub
 
         ' The icon as the bytes of a PNG picture, for a report's image field.

@@ -1,0 +1,211 @@
+Imports System.Collections.ObjectModel
+Imports System.Data
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports GData
+Imports GUIDta
+
+' Sale generation (J14 from the menu's dialog, J3 automatic) on a company of its own, S5: partner P5
+' (cash desk W5) linked to contracts C5A and C5B; orders A1 (C5A, two days ago), A2 (C5A, today) and
+' B1 (C5B, two days ago, with a failed item, so it never integrates).
+Public Class SalesTests
+
+    Private Shared ReadOnly LockPath As String = Path.Combine(TestHome.Folder, "History", "Guidta", "SaleGenerator.txt")
+
+    Public Sub New()
+        For Each table As String In {"Company WHERE Code", "Cashier WHERE CompanyCode", "Partner WHERE CompanyCode", "Contract WHERE CompanyCode",
+                                     "PartnerContract WHERE Partner_CompanyCode", "WebOrder WHERE CompanyCode", "Sale WHERE CompanyCode", "CashState WHERE CompanyCode"}
+            GDatabase.Execute("DELETE FROM " & table & "='S5'")
+        Next
+        GDatabase.Execute("DELETE FROM WebOrderItem WHERE InternalRef LIKE 'S5-%'")
+        GDatabase.Execute("INSERT INTO Company (Code, Name, Mail, MailServerName) VALUES ('S5', 'Sales test', 's5@sales.test', '')")
+        GDatabase.Execute("INSERT INTO Cashier (CompanyCode, Code, Mail, DTAMailAlertOK, DTAMailAlertKO) VALUES ('S5', 'OKC', 'ok@s5.test', 1, 0), ('S5', 'KOC', 'ko@s5.test', 0, 1)")
+        GDatabase.Execute("INSERT INTO Partner (CompanyCode, Code, Label, CashDeskCode, CashDeskCompanyCode, UserCode) VALUES ('S5', 'P5', 'Shop', 'W5', 'S5', 'OKC')")
+        GDatabase.Execute("INSERT INTO Contract (CompanyCode, Code, Label) VALUES ('S5', 'C5A', 'Day'), ('S5', 'C5B', 'Week')")
+        GDatabase.Execute("INSERT INTO PartnerContract (Partner_CompanyCode, Partner_Code, Contract_CompanyCode, Contract_Code) VALUES ('S5', 'P5', 'S5', 'C5A'), ('S5', 'P5', 'S5', 'C5B')")
+        For Each o As Object() In {New Object() {"A1", "C5A", -2, 0}, New Object() {"A2", "C5A", 0, 0}, New Object() {"B1", "C5B", -2, 12}}
+            GDatabase.Execute("INSERT INTO WebOrder (InternalRef, CompanyCode, Partner_CompanyCode, Partner_Code, Contract_CompanyCode, Contract_Code, Id, ConfirmationNumber, OrderDate, OrderAmount) VALUES (@p0, 'S5', 'S5', 'P5', 'S5', @p1, @p2, @p3, @p4, 10)",
+                              "S5-" & o(0), o(1), o(0), "CNF-" & o(0), Today.AddDays(CInt(o(2))).ToString("yyyy-MM-dd 10:00:00"))
+            GDatabase.Execute("INSERT INTO WebOrderItem (InternalRef, Id, ErrorCode, SuccessfulFlag, ErrorMessage) VALUES (@p0, 'OI-1', @p1, @p2, 'Refused')", "S5-" & o(0), o(3), If(CInt(o(3)) = 0, 1, 0))
+        Next
+        If File.Exists(LockPath) Then File.Delete(LockPath)
+    End Sub
+
+    Private Shared Function Integrated() As String
+        Return String.Join(",", GDatabase.GetTable("SELECT Id FROM WebOrder WHERE CompanyCode='S5' AND IntegrationDate IS NOT NULL ORDER BY Id").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+    End Function
+
+    ' Runs the action as company S5 and puts back the logged-in company, cashier and config.
+    Private Shared Sub AsS5(ByVal action As Action)
+        Dim company As GCompany = GGlobal.UI.Company, cashier As GCashier = GGlobal.UI.Cashier, config As GDta.GConfig = GGlobal.DTAConfig
+        GGlobal.UI.Company = New GCompany
+        GGlobal.UI.Cashier = New GCashier
+        Try
+            GGlobal.GDataGDGlobal_definst.GD.FindCompany(New GBasic.GBString("S5"), GGlobal.UI.Company)
+            action()
+        Finally
+            GGlobal.UI.Company = company
+            GGlobal.UI.Cashier = cashier
+            GGlobal.DTAConfig = config
+        End Try
+    End Sub
+
+    Private Shared Sub RunAuto(ByVal commandLine As String)
+        Dim args As New ReadOnlyCollection(Of String)(commandLine.Split(" "c))
+        AsS5(Sub() GetType(GGlobal).GetMethod("RunAuto", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, New Object() {args}))
+    End Sub
+
+    ' J14: the menu's dialog runs frmSaleGeneration for the ticked contracts (none: all), the date and
+    ' the all-orders flag; the generation window shows the generator's events and the outcome.
+    <Theory>
+    <InlineData("C5A", -1, False, "A1", "Integration succeeded")>
+    <InlineData("", -5, True, "A1,A2", "Integration failed")>
+    Public Sub MenuDialogGeneratesSales(ByVal contract As String, ByVal days As Integer, ByVal allOrders As Boolean, ByVal expected As String, ByVal outcome As String)
+        Dim title As String = Nothing
+        Dim tree As New List(Of String)
+        Dim form As frmSaleFollowUp = Nothing
+        AsS5(Sub()
+                 form = New frmSaleFollowUp
+                 form.Show()
+                 For i As Integer = 0 To form.lstContracts.Items.Count - 1
+                     If contract <> "" AndAlso form.lstContracts.Items(i).ToString().StartsWith(contract) Then form.lstContracts.SetItemChecked(i, True)
+                 Next
+                 form.pkrAccountingDate.Value = Today.AddDays(days)
+                 form.chkAllOrders.Checked = allOrders
+                 Dim timer As New Timer With {.Interval = 100}
+                 AddHandler timer.Tick, Sub()
+                                            Dim gen As frmSaleGeneration = Application.OpenForms.OfType(Of frmSaleGeneration)().FirstOrDefault()
+                                            If gen Is Nothing OrElse Not gen.cmdOK.Enabled Then Return
+                                            timer.Stop()
+                                            title = gen.lblTitle.Text
+                                            Dim walk As Action(Of TreeNodeCollection) = Nothing
+                                            walk = Sub(nodes)
+                                                       For Each n As TreeNode In nodes
+                                                           tree.Add(n.Text)
+                                                           walk(n.Nodes)
+                                                       Next
+                                                   End Sub
+                                            walk(gen.TraceTreeView.Nodes)
+                                            gen.cmdOK.PerformClick()
+                                        End Sub
+                 timer.Start()
+                 form.cmdOK.PerformClick()
+             End Sub)
+        Assert.Equal(expected, Integrated())
+        Assert.Equal(outcome, title)
+        Assert.Equal(DialogResult.OK, form.DialogResult)
+        Assert.Contains(tree, Function(t) t.StartsWith("Cash state ") AndAlso t.Contains("Order A1"))
+        Assert.Equal(allOrders, tree.Contains("OrderID : B1"))
+        Assert.False(File.Exists(LockPath))
+        form.Dispose()
+    End Sub
+
+    ' Lock file: none or this machine's key lets the run generate (and removes it); another key stops it.
+    <Theory>
+    <InlineData(Nothing, "A1,A2", False)>
+    <InlineData("own", "A1,A2", False)>
+    <InlineData("OTHERPC\bob", "", True)>
+    Public Sub LockFileRules(ByVal content As String, ByVal expected As String, ByVal lockLeft As Boolean)
+        If content IsNot Nothing Then
+            Directory.CreateDirectory(Path.GetDirectoryName(LockPath))
+            File.WriteAllText(LockPath, If(content = "own", GGlobal.GBasicGBGlobal_definst.GB.GetLockKey(), content))
+        End If
+        RunAuto("S5")
+        Assert.Equal(expected, Integrated())
+        Assert.Equal(lockLeft, File.Exists(LockPath))
+    End Sub
+
+    ' accdate=N shifts today by N days (not a number: today); catalog= keeps the listed contracts'
+    ' partner links (none found: all orders).
+    <Theory>
+    <InlineData("S5 accdate=-1", "A1")>
+    <InlineData("S5 AccDate=x catalog=C5A", "A1,A2")>
+    <InlineData("S5 catalog=C5B;C5A accdate=-1", "A1")>
+    <InlineData("S5 catalog=NONE accdate=-3", "")>
+    Public Sub AutoArguments(ByVal commandLine As String, ByVal expected As String)
+        RunAuto(commandLine)
+        Assert.Equal(expected, Integrated())
+    End Sub
+
+    ' J3 from the program's start: the report mail with the generator's log goes to the OK
+    ' subscribers when every order integrated, else to the KO ones.
+    <Theory>
+    <InlineData("catalog=C5A accdate=-1", "A1", "ok@s5.test")>
+    <InlineData("catalog=C5B", "", "ko@s5.test")>
+    Public Sub AutomaticRunMailsTheReport(ByVal arguments As String, ByVal expected As String, ByVal recipient As String)
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Dim mail As String = Nothing
+        Dim sink As New Threading.Thread(Sub() mail = ReceiveMail(listener)) With {.IsBackground = True}
+        sink.Start()
+        GDatabase.Execute("UPDATE Company SET MailServerName='127.0.0.1', MailServerPort=@p0 WHERE Code='S5'", CType(listener.LocalEndpoint, IPEndPoint).Port)
+
+        StartProgram("S5 " & arguments)
+        sink.Join(5000)
+        listener.Stop()
+
+        Assert.Equal(expected, Integrated())
+        Assert.NotNull(mail)
+        Assert.Contains("RCPT TO:<" & recipient & ">", mail)
+        Assert.Contains("Subject: Sales integration report", mail)
+        Assert.Contains("filename=SaleGenerator_S5_", mail)
+    End Sub
+
+    ' When the active season is not the current one, the automatic run writes one line and stops.
+    <Fact>
+    Public Sub AutomaticRunStopsOutOfSeason()
+        Dim logPath As String = Path.Combine(TestHome.Folder, "log", "GUIDTA.log")
+        Dim lines As Integer = If(File.Exists(logPath), File.ReadAllLines(logPath).Length, 0)
+        GDatabase.Execute("UPDATE Season SET Active=1-Active")
+        Try
+            StartProgram("S5")
+        Finally
+            GDatabase.Execute("UPDATE Season SET Active=1-Active")
+        End Try
+        Assert.Equal("", Integrated())
+        Assert.Equal(lines + 1, File.ReadAllLines(logPath).Length)
+        Assert.Contains("saison active", File.ReadAllLines(logPath).Last())
+    End Sub
+
+    ' The program started with this command line, on the tests' home.
+    Private Shared Sub StartProgram(ByVal commandLine As String)
+        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GUIDta.exe") & """ " & commandLine) With {.UseShellExecute = False}
+        start.EnvironmentVariables("GUIDTA_HOME") = TestHome.Folder
+        start.EnvironmentVariables("MONO_IOMAP") = "all"
+        Using program As Process = Process.Start(start)
+            Assert.True(program.WaitForExit(60000))
+        End Using
+    End Sub
+
+    ' A one-message SMTP server: answers the dialogue and returns the commands and message it got.
+    Private Shared Function ReceiveMail(ByVal listener As TcpListener) As String
+        Using client As TcpClient = listener.AcceptTcpClient(), stream As NetworkStream = client.GetStream()
+            Dim reader As New StreamReader(stream), writer As New StreamWriter(stream) With {.AutoFlush = True, .NewLine = vbCrLf}
+            Dim got As New Text.StringBuilder
+            writer.WriteLine("220 sink")
+            Do
+                Dim line As String = reader.ReadLine()
+                If line Is Nothing Then Exit Do
+                got.AppendLine(line)
+                If line.ToUpperInvariant() = "DATA" Then
+                    writer.WriteLine("354 go on")
+                    Do
+                        line = reader.ReadLine()
+                        If line Is Nothing OrElse line = "." Then Exit Do
+                        got.AppendLine(line)
+                    Loop
+                    writer.WriteLine("250 kept")
+                ElseIf line.ToUpperInvariant() = "QUIT" Then
+                    writer.WriteLine("221 bye")
+                    Exit Do
+                Else
+                    writer.WriteLine("250 ok")
+                End If
+            Loop
+            Return got.ToString()
+        End Using
+    End Function
+
+End Class

@@ -1,0 +1,60 @@
+Imports System.IO
+Imports GUIDta
+
+Public Class TestContractorTests
+
+    ' Tools > Test contractor as an administrator: the stand-in tool beside the program gets four
+    ' arguments per contract of every partner and writes them, one contract a line, to
+    ' GUIDTATestContractor.txt in the current folder. Quotes, spaces and backslashes reach it unchanged.
+    <Fact> Public Sub ToolGetsEveryContractsCredentials()
+        TestHome.LoginAs("01", "ADMIN", "admin01")
+        Dim expected As String() = {"client ""7""" & vbTab & "lo\""g" & vbTab & "pa""ss\w d\" & vbTab & "01",
+                                    "C8" & vbTab & "" & vbTab & "x\y" & vbTab & "01"}
+        Dim partners As New List(Of GDta.GPartner)
+        Dim folder As String = Path.Combine(TestHome.Folder, "contractor")
+        Directory.CreateDirectory(folder)
+        Dim outFile As String = Path.Combine(folder, "GUIDTATestContractor.txt")
+        Dim before As String = Environment.CurrentDirectory
+        ' The program looks for the tool beside its own executable: here the test host.
+        Dim tool As String = Path.Combine(Path.GetDirectoryName(Environment.GetCommandLineArgs()(0)), "GUIDTATestContractor.exe")
+        Dim placed As Boolean = Not File.Exists(tool)
+        If placed Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GUIDTATestContractor.exe"), tool)
+        Dim main As New frmMain
+        Try
+            For Each line As String In expected
+                Dim values As String() = line.Split(CChar(vbTab))
+                Dim partner As New GDta.GPartner
+                partner.CompanyCode.Value = "01"
+                partner.Code.Value = "TCT" & partners.Count
+                partners.Add(partner)
+                Dim pc As New GDta.GPartnerContract
+                pc.Partner_CompanyCode.Value = "01"
+                pc.Partner_Code.Value = partner.Code.Value
+                pc.Contract_CompanyCode.Value = values(3)
+                pc.Contract_Code.Value = "SEASN"
+                pc.ClientID.Value = values(0)
+                pc.Login.Value = values(1)
+                pc.Password.Value = values(2)
+                Assert.True(partner.AddNew() AndAlso pc.AddNew())
+            Next
+            main.Show()
+            Assert.True(main.mnuTestContractor.Visible AndAlso main.mnuTestContractor.Enabled)
+            Environment.CurrentDirectory = folder
+            main.mnuTestContractor.PerformClick()
+            For waited As Integer = 1 To 200
+                If File.Exists(outFile) Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Threading.Thread.Sleep(500)
+            Dim got As String() = File.ReadAllLines(outFile)
+            Assert.Subset(New HashSet(Of String)(got), New HashSet(Of String)(expected))
+        Finally
+            Environment.CurrentDirectory = before
+            If placed Then File.Delete(tool)
+            main.Close()
+            For Each partner As GDta.GPartner In partners
+                partner.DeleteCascade()
+            Next
+        End Try
+    End Sub
+End Class
