@@ -761,7 +761,7 @@ Public Class frmOrderFollowUp
         Dim IFrm As GGUI = GGlobal.GUIGUIGlobal_definst.GU
         Dim xReport As ReportClass
 
-        Dim xList() As String = {GetMessage(EfrmOrderFollowUp.EReportOrder), GetMessage(EfrmOrderFollowUp.EReportOrderList), GetMessage(EfrmOrderFollowUp.EReportDetailledOrderList)}
+        Dim xList() As String = {GetMessage(EfrmOrderFollowUp.EReportOrderList), GetMessage(EfrmOrderFollowUp.EReportOrder), GetMessage(EfrmOrderFollowUp.EReportDetailledOrderList)}
         ' ShowPrintList fills xPrintType and xReportCode. Any code other than "0", "1" or "2",
         ' including the initial empty one, produces no report.
         IFrm.ShowPrintList(xList, xPrintType, xReportCode, True, "")

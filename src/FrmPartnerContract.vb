@@ -160,13 +160,12 @@ Public Class frmPartnerContract
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOK.Click
-        ' If nothing changed, the form closes with the button's designer DialogResult of Cancel,
-        ' so the caller gets no OK and pc is left as it was.
+        ' If nothing changed, Close ends the dialog as Cancel, so the caller gets no OK and pc is
+        ' left as it was.
         If Me.modify Then
             If Not Me.IsValidData() Then
                 GErrorMessage.Display(GGlobal.GBasicGBGlobal_definst.GB.Error, True, "", "", Nothing)
-                ' cmdOK carries DialogResult Cancel, so clicking it would close the form; None
-                ' keeps the dialog open to let the user correct the data.
+                ' None keeps the dialog open to let the user correct the data.
                 Me.DialogResult = Windows.Forms.DialogResult.None
                 Return
             End If

@@ -397,7 +397,7 @@ Module GGlobal
                 If currentCatalog.FavouriteDomain > 0 Then
                     Dim ErrMess As String = String.Empty
                     If TestDomain(currentCatalog.FavouriteDomain, currentCatalog.Contract_Code.Value, ErrMess) < 0 Then
-                        m_traceFile.Log("Le catalogue " & currentCatalog.Contract_Code.Value & "n'est pas sur le bon domaine", True, True)
+                        m_traceFile.Log("Le catalogue " & currentCatalog.Contract_Code.Value & " n'est pas sur le bon domaine", True, True)
                         Continue For
                     End If
                 End If

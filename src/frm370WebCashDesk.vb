@@ -97,7 +97,7 @@ Public Class frm370WebCashDesk
         valid = valid And GUIGUIGlobal_definst.GU.IsFieldValid(txtTicketSellerId.Text <> "", lblTicketSellerId)
         valid = valid And GUIGUIGlobal_definst.GU.IsFieldValid(txtTicketSellerName.Text <> "", lblTicketSellerName)
         valid = valid And GUIGUIGlobal_definst.GU.IsFieldValid(txtPointOfSaleName.Text <> "", lblPointOfSaleName)
-        If chkWebShop.Checked Then
+        If Not chkWebShop.Checked Then
             valid = valid And GUIGUIGlobal_definst.GU.IsFieldValid(txtCashDesk.Text <> "", lblCashDesk)
         End If
         cmdOK.Enabled = valid
@@ -187,7 +187,7 @@ Public Class frm370WebCashDesk
         modify = True
     End Sub
 
-    Private Sub txtPointOfSaleName_TextChanged(sender As Object, e As EventArgs) Handles txtPointOfSaleName.TextChanged
+    Private Sub txtPointOfSaleName_TextChanged(sender As Object, e As EventArgs) Handles txtPointOfSaleName.TextChanged, txtCashDesk.TextChanged
         UpdateContext()
         modify = True
     End Sub

@@ -584,7 +584,7 @@ Public Class frmOrderFollowUpDetail
     End Function
 
     Private Function isOrderProduced(ByVal reference As String) As Boolean
-        GGDtaSale.IsOrderProduced(GGlobal.UI.Company.Code.Value, reference)
+        Return GGDtaSale.IsOrderProduced(GGlobal.UI.Company.Code.Value, reference)
     End Function
 
     Private Function GetProductLabel(ByVal order As GDTAPersist.Order, ByVal oi As GDTAPersist.AbstractOrderItem) As String

@@ -1,8 +1,6 @@
 Imports System.Collections.ObjectModel
 Imports System.Data
 Imports System.IO
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Reflection
 Imports GData
 Imports GUIDta
@@ -135,16 +133,12 @@ Public Class SalesTests
     <InlineData("catalog=C5A accdate=-1", "A1", "ok@s5.test")>
     <InlineData("catalog=C5B", "", "ko@s5.test")>
     Public Sub AutomaticRunMailsTheReport(ByVal arguments As String, ByVal expected As String, ByVal recipient As String)
-        Dim listener As New TcpListener(IPAddress.Loopback, 0)
-        listener.Start()
-        Dim mail As String = Nothing
-        Dim sink As New Threading.Thread(Sub() mail = ReceiveMail(listener)) With {.IsBackground = True}
-        sink.Start()
-        GDatabase.Execute("UPDATE Company SET MailServerName='127.0.0.1', MailServerPort=@p0 WHERE Code='S5'", CType(listener.LocalEndpoint, IPEndPoint).Port)
-
-        StartProgram("S5 " & arguments)
-        sink.Join(5000)
-        listener.Stop()
+        Dim mail As String
+        Using sink As New SmtpSink
+            GDatabase.Execute("UPDATE Company SET MailServerName='127.0.0.1', MailServerPort=@p0 WHERE Code='S5'", sink.Port)
+            SmtpSink.StartProgram("S5 " & arguments)
+            mail = sink.Mail()
+        End Using
 
         Assert.Equal(expected, Integrated())
         Assert.NotNull(mail)
@@ -160,7 +154,7 @@ Public Class SalesTests
         Dim lines As Integer = If(File.Exists(logPath), File.ReadAllLines(logPath).Length, 0)
         GDatabase.Execute("UPDATE Season SET Active=1-Active")
         Try
-            StartProgram("S5")
+            SmtpSink.StartProgram("S5")
         Finally
             GDatabase.Execute("UPDATE Season SET Active=1-Active")
         End Try
@@ -168,44 +162,5 @@ Public Class SalesTests
         Assert.Equal(lines + 1, File.ReadAllLines(logPath).Length)
         Assert.Contains("saison active", File.ReadAllLines(logPath).Last())
     End Sub
-
-    ' The program started with this command line, on the tests' home.
-    Private Shared Sub StartProgram(ByVal commandLine As String)
-        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GUIDta.exe") & """ " & commandLine) With {.UseShellExecute = False}
-        start.EnvironmentVariables("GUIDTA_HOME") = TestHome.Folder
-        start.EnvironmentVariables("MONO_IOMAP") = "all"
-        Using program As Process = Process.Start(start)
-            Assert.True(program.WaitForExit(60000))
-        End Using
-    End Sub
-
-    ' A one-message SMTP server: answers the dialogue and returns the commands and message it got.
-    Private Shared Function ReceiveMail(ByVal listener As TcpListener) As String
-        Using client As TcpClient = listener.AcceptTcpClient(), stream As NetworkStream = client.GetStream()
-            Dim reader As New StreamReader(stream), writer As New StreamWriter(stream) With {.AutoFlush = True, .NewLine = vbCrLf}
-            Dim got As New Text.StringBuilder
-            writer.WriteLine("220 sink")
-            Do
-                Dim line As String = reader.ReadLine()
-                If line Is Nothing Then Exit Do
-                got.AppendLine(line)
-                If line.ToUpperInvariant() = "DATA" Then
-                    writer.WriteLine("354 go on")
-                    Do
-                        line = reader.ReadLine()
-                        If line Is Nothing OrElse line = "." Then Exit Do
-                        got.AppendLine(line)
-                    Loop
-                    writer.WriteLine("250 kept")
-                ElseIf line.ToUpperInvariant() = "QUIT" Then
-                    writer.WriteLine("221 bye")
-                    Exit Do
-                Else
-                    writer.WriteLine("250 ok")
-                End If
-            Loop
-            Return got.ToString()
-        End Using
-    End Function
 
 End Class

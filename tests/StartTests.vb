@@ -22,6 +22,13 @@ Public Class StartTests
         Assert.Equal(DialogResult.OK, form.DialogResult)
         Assert.Equal("Ugo", GGlobal.UI.Cashier.Name.Value)
         Assert.Equal("Demo Mountain Lifts", GGlobal.UI.Company.Name.Value)
+        GDta.GGDta.GetConfig(GGlobal.UI.Company.Code, GGlobal.DTAConfig)
+        Dim main As New frmMain
+        main.Show()
+        Assert.Contains("Demo Mountain Lifts", main.Text)
+        Assert.Contains("Ugo", main.Text)
+        Assert.Equal(GGlobal.MMessage.FindMessage(1, 1), main.mnuConfig.Text)
+        TestHome.AnswerDialogs(Sub() main.Close(), DialogResult.Yes)
     End Sub
 
     <Theory>
@@ -35,5 +42,24 @@ Public Class StartTests
         Assert.False(form.IsDisposed)
         form.Close()
         Assert.Equal(DialogResult.Cancel, form.DialogResult)
+    End Sub
+
+    <Fact> Public Sub AboutShowsTheApplicationTitle()
+        TestHome.LoginAs("01", "ADMIN", "admin01")
+        Dim main As New frmMain
+        main.Show()
+        Dim dialogs As List(Of String) = TestHome.AnswerDialogs(Sub() main.mnuAbout.PerformClick())
+        Assert.Contains(GGlobal.GGPLApplication_definst.GetApplicationTitle(GPLApplication.ApplicationEnum.eDTA), Assert.Single(dialogs))
+        TestHome.AnswerDialogs(Sub() main.Close(), DialogResult.Yes)
+    End Sub
+
+    <Fact> Public Sub ExitAndEscapeAskBeforeClosing()
+        TestHome.LoginAs("01", "ADMIN", "admin01")
+        Dim main As New frmMain
+        main.Show()
+        Assert.Single(TestHome.AnswerDialogs(Sub() main.mnuExit.PerformClick(), DialogResult.No))
+        Assert.False(main.IsDisposed)
+        Assert.Single(TestHome.AnswerDialogs(Sub() TestHome.Invoke(main, "frmMain_KeyDown", main, New KeyEventArgs(Keys.Escape)), DialogResult.Yes))
+        Assert.True(main.IsDisposed)
     End Sub
 End Class

@@ -15,10 +15,11 @@ Public Class TestContractorTests
         Directory.CreateDirectory(folder)
         Dim outFile As String = Path.Combine(folder, "GUIDTATestContractor.txt")
         Dim before As String = Environment.CurrentDirectory
-        ' The program looks for the tool beside its own executable: here the test host.
+        ' The program looks for the tool beside its own executable, here the test host: the built tool
+        ' is put there and left (a test run beside this one may be using it).
+        Dim built As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GUIDTATestContractor.exe")
         Dim tool As String = Path.Combine(Path.GetDirectoryName(Environment.GetCommandLineArgs()(0)), "GUIDTATestContractor.exe")
-        Dim placed As Boolean = Not File.Exists(tool)
-        If placed Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GUIDTATestContractor.exe"), tool)
+        If Not File.Exists(tool) OrElse Not File.ReadAllBytes(tool).SequenceEqual(File.ReadAllBytes(built)) Then File.Copy(built, tool, True)
         Dim main As New frmMain
         Try
             For Each line As String In expected
@@ -41,17 +42,16 @@ Public Class TestContractorTests
             Assert.True(main.mnuTestContractor.Visible AndAlso main.mnuTestContractor.Enabled)
             Environment.CurrentDirectory = folder
             main.mnuTestContractor.PerformClick()
-            For waited As Integer = 1 To 200
-                If File.Exists(outFile) Then Exit For
-                Threading.Thread.Sleep(100)
+            Dim got As String() = {}
+            For waited As Integer = 1 To 100
+                Threading.Thread.Sleep(200)
+                If File.Exists(outFile) Then got = File.ReadAllLines(outFile)
+                If expected.All(Function(line) got.Contains(line)) Then Exit For
             Next
-            Threading.Thread.Sleep(500)
-            Dim got As String() = File.ReadAllLines(outFile)
             Assert.Subset(New HashSet(Of String)(got), New HashSet(Of String)(expected))
         Finally
             Environment.CurrentDirectory = before
-            If placed Then File.Delete(tool)
-            main.Close()
+            TestHome.AnswerDialogs(Sub() main.Close(), DialogResult.Yes)
             For Each partner As GDta.GPartner In partners
                 partner.DeleteCascade()
             Next

@@ -964,8 +964,52 @@ Namespace C1.Win.C1TrueDBGrid
             Dim lastCol As Integer = mLastCol
             mPosition = CurrentCell.RowIndex
             mLastCol = CurrentCell.ColumnIndex
-            RaiseEvent RowColChange(Me, New RowColChangeEventArgs(lastRow, lastCol))
+            If mUserMoves > 0 Then
+                If mPendingChange Is Nothing Then mPendingChange = New RowColChangeEventArgs(lastRow, lastCol)
+            Else
+                RaiseEvent RowColChange(Me, New RowColChangeEventArgs(lastRow, lastCol))
+            End If
         End Sub
+
+        ' A move by mouse or keyboard is told (RowColChange) once the grid has set its selection for
+        ' it, so that the row the handlers then add to the selection stays selected.
+        Private mUserMoves As Integer
+        Private mPendingChange As RowColChangeEventArgs
+
+        Private Sub EndUserMove()
+            mUserMoves -= 1
+            If mUserMoves > 0 OrElse mPendingChange Is Nothing Then Exit Sub
+            Dim args As RowColChangeEventArgs = mPendingChange
+            mPendingChange = Nothing
+            RaiseEvent RowColChange(Me, args)
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            mUserMoves += 1
+            Try
+                MyBase.OnMouseDown(e)
+            Finally
+                EndUserMove()
+            End Try
+        End Sub
+
+        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+            mUserMoves += 1
+            Try
+                MyBase.OnKeyDown(e)
+            Finally
+                EndUserMove()
+            End Try
+        End Sub
+
+        Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
+            mUserMoves += 1
+            Try
+                Return MyBase.ProcessDialogKey(keyData)
+            Finally
+                EndUserMove()
+            End Try
+        End Function
 
         Protected Overrides Sub OnSelectionChanged(ByVal e As EventArgs)
             MyBase.OnSelectionChanged(e)

@@ -40,6 +40,8 @@ Namespace GUI
         Public Sub Init(ByVal dsn As String, ByVal extendColumn As Integer, ByVal widthRatio As Double)
             Me.DSN = dsn
             mExtendColumn = extendColumn
+            ' A list shows its query; its cells are not edited.
+            mList.AllowUpdate = False
             Refresh()
         End Sub
 

@@ -66,3 +66,8 @@ INSERT INTO AuditLog (InsertDate, LogType, Service, Partner_CompanyCode, Partner
 INSERT INTO AuditLog (InsertDate, LogType, Service, Partner_CompanyCode, Partner_Code, Contract_Code, State) VALUES ('2026-01-11 14:02:41', 2, 3, '01', 'WEBSH', 'WINTR', 'Order ORD-1002: permission refused');
 INSERT INTO AuditLog (InsertDate, LogType, Service, Partner_CompanyCode, Partner_Code, Contract_Code, State) VALUES ('2026-01-12 08:40:19', 1, 3, '01', 'WEBSH', 'WINTR', 'Cancellation ORD-1003 received');
 INSERT INTO AuditLog (InsertDate, LogType, Service, Partner_CompanyCode, Partner_Code, Contract_Code, State) VALUES ('2026-01-12 02:00:00', 1, -1, '?', '?', '?', 'Platform link started');
+
+-- Order ORD-1001's second ticket is a booking without identification (the order is a CRM order);
+-- its buyer has a photo (a small PNG picture).
+UPDATE WebTicketItem SET IdentificationCode=NULL, Symbology=NULL, IsBookingWithoutIdentification=1 WHERE InternalRef='IR-0001' AND Id='TI-2';
+UPDATE Contact SET Photo=X'89504E470D0A1A0A0000000D4948445200000018000000200802000000873C2F6F0000005E4944415478DA6370CBDB4215C430740C7AB66F012E448241784CC1651603A946E0328E360691640A9A590C9498826C164E83E4C08018417A194435AF8D1A44D8A0691A1AB8100183A896B20765A6A5667944E5127278D722A3068D048300286622CAB6F7F5CD0000000049454E44AE426082' WHERE CompanyCode='01' AND ContactID='B2C-0001';

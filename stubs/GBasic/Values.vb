@@ -74,16 +74,18 @@ Namespace GBasic
             Return DateIsNull()
         End Function
 
+        ' A VB6-style format: "hh" is the 24-hour clock (the configuration's "hh:mm" sale time limit).
         Public Function FormatString(ByVal format As String) As String
-            Return If(DateIsNull(), "", Value.ToString(format))
+            Return If(DateIsNull(), "", Value.ToString(format.Replace("hh", "HH")))
         End Function
 
+        ' The null date formats like any other, as the text a grid cell shows for it.
         Public Function DateFormatString() As String
-            Return If(DateIsNull(), "", Value.ToString("d"))
+            Return Value.ToString("d")
         End Function
 
         Public Function DateTimeFormatString() As String
-            Return If(DateIsNull(), "", Value.ToString("g"))
+            Return Value.ToString()
         End Function
 
         Public Sub SQLToVB(ByVal field As Object)

@@ -32,7 +32,7 @@ Namespace GData
             Dim top As Match = Regex.Match(sql, "^\s*SELECT\s+TOP\s+(\d+)\s+", RegexOptions.IgnoreCase)
             If top.Success Then
                 sql = "SELECT " & sql.Substring(top.Length)
-                sql = Regex.Replace(sql, "(\s+ORDER\s+BY\s+[^)]*)?\s*;?\s*$", "$1 LIMIT " & top.Groups(1).Value, RegexOptions.IgnoreCase)
+                sql = New Regex("(\s+ORDER\s+BY\s+[^)]*)?\s*;?\s*$", RegexOptions.IgnoreCase).Replace(sql, "$1 LIMIT " & top.Groups(1).Value, 1)
             End If
             Return Regex.Replace(sql, "\s*\+\s*(?='(?:[^']|'')*')|(?<='(?:[^']|'')*')\s*\+\s*", "||")
         End Function

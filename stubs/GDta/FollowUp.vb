@@ -82,8 +82,10 @@ Namespace GDta.GDTAFollowUp
                 If .Catalog IsNot Nothing Then add("O.Contract_Code={0} AND O.Contract_CompanyCode={1}", New Object() {.Catalog.Code, .Catalog.CompanyCode})
                 If .Partner IsNot Nothing Then add("O.Partner_Code={0} AND O.Partner_CompanyCode={1}", New Object() {.Partner.Code, .Partner.CompanyCode})
                 If .OrderTypeSpecified Then add(ItemOf & "I.OrderType={0})", New Object() {.OrderType})
-                If Not String.IsNullOrEmpty(.AttributeKey) Then add("EXISTS (SELECT 1 FROM WebAttribute A WHERE A.InternalRef=O.InternalRef AND A.AKey={0})", New Object() {.AttributeKey})
-                If Not String.IsNullOrEmpty(.AttributeValue) Then add("EXISTS (SELECT 1 FROM WebAttribute A WHERE A.InternalRef=O.InternalRef AND A.AValue LIKE '%'||{0}||'%')", New Object() {.AttributeValue})
+                ' Key and value are those of one same attribute; the value is found within the text.
+                If Not String.IsNullOrEmpty(.AttributeKey) OrElse Not String.IsNullOrEmpty(.AttributeValue) Then
+                    add("EXISTS (SELECT 1 FROM WebAttribute A WHERE A.InternalRef=O.InternalRef AND (A.AKey={0} OR {0}='') AND IFNULL(A.AValue,'') LIKE '%'||{1}||'%')", New Object() {If(.AttributeKey, ""), If(.AttributeValue, "")})
+                End If
                 If Not String.IsNullOrEmpty(.PermissionSerialNumber) Then add(TicketOf & "T.PermissionSerialNumber={0})", New Object() {.PermissionSerialNumber})
                 If Not String.IsNullOrEmpty(.Identification) Then add(TicketOf & "T.IdentificationCode={0})", New Object() {.Identification})
                 If Not String.IsNullOrEmpty(.OrderId) Then add("O.Id={0}", New Object() {.OrderId})

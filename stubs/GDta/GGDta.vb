@@ -70,7 +70,7 @@ Namespace GDta
 
         ' The company's partners; all partners without a company.
         Public Shared Function GetPartners(Optional ByVal companyCode As GBString = Nothing) As List(Of GPartner)
-            If companyCode Is Nothing Then Return GPersistBase.LoadList(Of GPartner)("SELECT * FROM Partner ORDER BY CompanyCode, Code")
+            If companyCode Is Nothing OrElse companyCode.Value = "" Then Return GPersistBase.LoadList(Of GPartner)("SELECT * FROM Partner ORDER BY CompanyCode, Code")
             Return GPersistBase.LoadList(Of GPartner)("SELECT * FROM Partner WHERE CompanyCode=@p0 ORDER BY Code", companyCode.Value)
         End Function
 
@@ -125,10 +125,14 @@ Namespace GDta
             Return sql
         End Function
 
-        ' The order (by internal reference) with its items, ticket items and attributes.
+        ' The order (by internal reference) with its items, ticket items and attributes; the audit log
+        ' keeps a line of it.
         Public Shared Function DeleteOrder(ByVal internalRef As GBString, Optional ByVal ownTransaction As Boolean = True) As Boolean
             Return GPersistBase.Run(ownTransaction, "GGDta", "DeleteOrder",
                 Sub()
+                    For Each row As DataRow In GDatabase.GetTable("SELECT * FROM WebOrder WHERE InternalRef=@p0", internalRef.Value).Rows
+                        GAuditLog.Write(GDeclaration.ELogType.ltrAudit, GDeclaration.EContractorService.EOrder, row("Partner_CompanyCode"), row("Partner_Code"), row("Contract_Code"), "Order " & CStr(row("Id")) & " deleted")
+                    Next
                     For Each table As String In {"WebAttribute", "WebTicketItem", "WebOrderItem", "WebOrder"}
                         GDatabase.Execute("DELETE FROM " & table & " WHERE InternalRef=@p0", internalRef.Value)
                     Next

@@ -42,6 +42,7 @@ Namespace GDta
                 Dim ticket As New GTicketItem
                 GPersistBase.Fill(ticket, row)
                 ticket.TicketItemID.SQLToVB(row("Id"))
+                ticket.Identification.SQLToVB(row("IdentificationCode"))
                 ticketItems.Add(ticket)
             Next
             Return True

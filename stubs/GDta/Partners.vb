@@ -175,7 +175,15 @@ Namespace GDta
 
         ' The catalogue and contractor as last published (the platform stand-in's XML files).
         Public Function GetTicketCatalogue(ByVal catalogue As GTicketCatalogue, ByVal contractor As GContractor) As Boolean
-            Throw New NotImplementedException("J10 contract reports (published catalogue)")
+            Dim folder As String = GPublisherBase.PlatformFolder(Me)
+            Try
+                catalogue.Catalogue.Value = IO.File.ReadAllText(IO.Path.Combine(folder, "catalogue.xml"))
+                contractor.Contractor.Value = IO.File.ReadAllText(IO.Path.Combine(folder, "contractor.xml"))
+                Return True
+            Catch ex As Exception
+                SetError("Contract " & Contract_Code.Value & " of partner " & Partner_Code.Value & " is not on the platform: " & ex.Message, "GPartnerContract", "GetTicketCatalogue")
+                Return False
+            End Try
         End Function
     End Class
 

@@ -48,7 +48,10 @@ Namespace GUI
                 lstObjects.Items.Add(item)
             Next
 
-            Return ShowDialog()
+            Dim result As DialogResult = ShowDialog()
+            ' A delete the user declines leaves its reason in the shared error, which the callers show.
+            If result <> DialogResult.OK Then GBasic.GError.Current.InitWithString(String.Format(GTranslator.Text(GTranslator.GROUP_FORM, 13), ObjectCode), GBasic.GDeclaration.EErrorLevel.EInformation, "GDeleteList", "ShowList")
+            Return result
         End Function
 
     End Class

@@ -5,9 +5,9 @@ Namespace GUI
     Public Class GErrorMessage
 
         ' Programs of the suite; the value is the message group of the program in the application's
-        ' catalogue.
+        ' catalogue (a group no form of the application uses for its own texts).
         Public Enum EProgram
-            Managing = 10
+            Managing = 30
         End Enum
 
         ' Shows the error; with details, its class, method and extra details follow the text.
@@ -37,10 +37,12 @@ Namespace GUI
             If title = "" Then title = GTranslator.Text(GTranslator.GROUP_CAPTION, captionNumber)
 
             MessageBox.Show(TryCast(owner, IWin32Window), text, title, MessageBoxButtons.OK, icon)
+            GBoxOwners.Release()
         End Sub
 
         Public Shared Sub DisplaySingleMessage(ByVal text As String)
             MessageBox.Show(text, GTranslator.Text(GTranslator.GROUP_CAPTION, 4), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            GBoxOwners.Release()
         End Sub
 
     End Class

@@ -13,7 +13,9 @@ Namespace GUI
                 defaultButton = MessageBoxDefaultButton.Button2
             End If
 
-            If MessageBox.Show(text, caption, MessageBoxButtons.YesNo, MessageBoxIcon.Question, defaultButton) = DialogResult.Yes Then
+            Dim answer As DialogResult = MessageBox.Show(text, caption, MessageBoxButtons.YesNo, MessageBoxIcon.Question, defaultButton)
+            GBoxOwners.Release()
+            If answer = DialogResult.Yes Then
                 Return MsgBoxResult.Yes
             End If
             Return MsgBoxResult.No
@@ -21,6 +23,7 @@ Namespace GUI
 
         Public Shared Sub Exclamation(ByVal text As String, ByVal caption As String)
             MessageBox.Show(text, caption, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            GBoxOwners.Release()
         End Sub
 
     End Class

@@ -18,8 +18,8 @@ Namespace GUI
             PublicationAuto = 3
         End Enum
 
-        ' Text of an empty "##:##" mask with its prompts.
-        Public ReadOnly NOHOURMIN As String = "__:__"
+        ' Text of an empty "##:##" time mask (the mask stand-in, GXMask.GMask, shows no prompts).
+        Public ReadOnly NOHOURMIN As String = ""
 
         Public ReadOnly Translator As New GTranslator
 
@@ -27,6 +27,7 @@ Namespace GUI
 
         ' Loads the GUI catalogue (Message\GMGUI.txt under the home folder).
         Public Function Init() As Boolean
+            GBoxOwners.Watch()
             Dim home As String = If(GBasic.GHome.Folder, "")
             Return GTranslator.Load(Path.Combine(Path.Combine(home, "Message"), "GMGUI.txt"))
         End Function

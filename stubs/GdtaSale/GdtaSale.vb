@@ -12,9 +12,10 @@ Namespace GdtaSale
             Return GDatabase.FilePath <> "" OrElse GDta.GGDta.Init()
         End Function
 
-        ' True when a sale was generated from the order with this reference (confirmation number).
+        ' True when a sale was generated from the order with this reference (confirmation number);
+        ' an empty company (monitoring mode) looks in every company.
         Public Shared Function IsOrderProduced(ByVal companyCode As String, ByVal reference As String) As Boolean
-            Return CInt(GDatabase.Scalar("SELECT COUNT(*) FROM Sale WHERE CompanyCode=@p0 AND Reference=@p1", companyCode, reference)) > 0
+            Return CInt(GDatabase.Scalar("SELECT COUNT(*) FROM Sale WHERE (CompanyCode=@p0 OR @p0='') AND Reference=@p1", If(companyCode, ""), reference)) > 0
         End Function
 
     End Class
@@ -129,10 +130,12 @@ Namespace GdtaSale
                     End Try
                     text &= " (" & CStr(orders.Rows(i)("ConfirmationNumber")) & ") " & amount.ToString("0.00") & ": sale " & saleId
                     mLog.Log(text & ", transaction " & transactionId & ", cash state " & cashStateId)
+                    GDta.GAuditLog.Write(GDta.GDeclaration.ELogType.ltrAudit, GDta.GDeclaration.EContractorService.ESale, orders.Rows(i)("Partner_CompanyCode"), orders.Rows(i)("Partner_Code"), orders.Rows(i)("Contract_Code"), text)
                     RaiseEvent CashStateEvent(CStr(cashStateId), CStr(transactionId), text)
                 Catch ex As Exception
                     failed += 1
                     Fail(ex.Message, order.InternalRef.Value)
+                    GDta.GAuditLog.Write(GDta.GDeclaration.ELogType.ltrErr, GDta.GDeclaration.EContractorService.ESale, orders.Rows(i)("Partner_CompanyCode"), orders.Rows(i)("Partner_Code"), orders.Rows(i)("Contract_Code"), ex.Message)
                 End Try
                 RaiseEvent ProgressEvent(orders.Rows.Count, i + 1)
             Next
