@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Reflection
 Imports System.Xml.Linq
 Imports GUIDta
 
@@ -64,22 +63,9 @@ Public Class OccTests
         File.Delete(dataFile)
     End Sub
 
-    ' Clicks the button and answers OK to each message box it opens; returns their texts. Mono's
-    ' message box draws its text itself (no control holds it), so it is read from the box's field.
+    ' Clicks the button and answers OK to each message box it opens; returns their texts.
     Private Function Click(ByVal button As Button) As String
-        Dim texts As New List(Of String)
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                                       Dim field As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                       texts.Add(If(field Is Nothing, box.Text, CStr(field.GetValue(box))))
-                                       box.DialogResult = DialogResult.OK
-                                   Next
-                               End Sub
-        timer.Start()
-        button.PerformClick()
-        timer.Stop()
-        Return String.Join(" | ", texts)
+        Return String.Join(" | ", TestHome.AnswerDialogs(Sub() button.PerformClick()))
     End Function
 
     ' Test connection, then Update points of sale: the channel without a point of sale gets a new

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports C1.Win.C1TrueDBGrid
 Imports GData
 Imports GUIDta
@@ -66,35 +65,6 @@ Public Class PartnersTests
         Return form
     End Function
 
-    ' Runs the action; each modal window it opens is handed once to onWindow, which may fill it and
-    ' gives the answer (None: the window closes itself). Returns the windows' texts (Mono's message
-    ' box draws its text itself, so it is read from its field).
-    Private Shared Function Answer(ByVal action As Action, ByVal onWindow As Func(Of Form, DialogResult)) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso Not seen.Contains(f)).ToList()
-                                       seen.Add(box)
-                                       Dim field As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                       texts.Add(If(field Is Nothing, box.Text, CStr(field.GetValue(box))))
-                                       Dim result As DialogResult = onWindow(box)
-                                       If result <> DialogResult.None Then box.DialogResult = result
-                                   Next
-                               End Sub
-        timer.Start()
-        Try
-            action()
-        Finally
-            timer.Stop()
-        End Try
-        Return texts
-    End Function
-
-    Private Shared Function Answer(ByVal action As Action, ByVal answer_ As DialogResult) As List(Of String)
-        Return Answer(action, Function(f) answer_)
-    End Function
-
     Private Shared Function Codes(ByVal grid As C1TrueDBGrid, Optional ByVal col As Integer = 0) As String()
         Return Enumerable.Range(0, grid.Rows.Count).Select(Function(r) grid.Columns(col).CellText(r).Trim()).Where(Function(c) c.StartsWith("PT") OrElse c.StartsWith("CC")).ToArray()
     End Function
@@ -125,7 +95,7 @@ Public Class PartnersTests
         Assert.Equal({"PTB", "PTA"}, Codes(list.TDBGrid1))
 
         ClickRow(list.TDBGrid1, "PTA")
-        Answer(Sub() list.cmdDelete.PerformClick(), DialogResult.Yes)
+        TestHome.AnswerDialogs(Sub() list.cmdDelete.PerformClick(), DialogResult.Yes)
 
         Assert.Equal({"PTB"}, Codes(list.TDBGrid1))
         Assert.Equal(0, Count("SELECT COUNT(*) FROM Partner WHERE Code='PTA'") + Count("SELECT COUNT(*) FROM PartnerContract WHERE Partner_Code='PTA'") + Count("SELECT COUNT(*) FROM PartnerB2B WHERE Partner_Code='PTA'"))
@@ -142,7 +112,7 @@ Public Class PartnersTests
         Dim grid As C1TrueDBGrid = CType(list.Controls("TDBGrid1"), C1TrueDBGrid)
         ClickRow(grid, code)
 
-        Dim texts As List(Of String) = Answer(Sub() CType(list.Controls("cmdDelete"), Button).PerformClick(), DialogResult.Yes)
+        Dim texts As List(Of String) = TestHome.AnswerDialogs(Sub() CType(list.Controls("cmdDelete"), Button).PerformClick(), DialogResult.Yes)
 
         Assert.Contains("Deletion refused: sales exist for this object.", texts.Last())
         Assert.Contains(code, Codes(grid))
@@ -170,7 +140,7 @@ Public Class PartnersTests
         Assert.Equal({"PTN", "New shop", "USER1", "WEB"}, {form.lblCodeValue.Text, form.txtLabel.Text, form.GcmbUserCode.GetSelectedCode(), form.GcmbCashDeskCode.GetSelectedCode()})
 
         form.txtLabel.Text = "Renamed shop"
-        Dim texts As List(Of String) = Answer(Sub() form.cmdCancel.PerformClick(), DialogResult.No)
+        Dim texts As List(Of String) = TestHome.AnswerDialogs(Sub() form.cmdCancel.PerformClick(), DialogResult.No)
         Assert.Contains("Les modifications ne sont pas enregistrées", texts.Single())
         Assert.True(form.Visible)
     End Sub
@@ -191,9 +161,9 @@ Public Class PartnersTests
     Public Sub FailedSaveRollsBack()
         Dim form As frmPartner = OpenPartner("PTA", 2)
         form.txtLabel.Text = "Half saved"
-        Answer(Sub() form.cmdAddB2B.PerformClick(), Function(f) FillB2B(f, "CC001", "S-DUP"))
+        TestHome.AnswerDialogs(Sub() form.cmdAddB2B.PerformClick(), Function(f) FillB2B(f, "CC001", "S-DUP"))
 
-        Dim texts As List(Of String) = Answer(Sub() form.cmdOK.PerformClick(), DialogResult.OK)
+        Dim texts As List(Of String) = TestHome.AnswerDialogs(Sub() form.cmdOK.PerformClick(), DialogResult.OK)
 
         Assert.Contains("UNIQUE", texts.Single())
         Assert.Equal("Alpha shop", CStr(GDatabase.Scalar("SELECT Label FROM Partner WHERE Code='PTA'")))
@@ -224,8 +194,8 @@ Public Class PartnersTests
     <Fact>
     Public Sub ContractLinksAreSavedWithThePartner()
         Dim form As frmPartner = OpenPartner("PTA", 1)
-        Answer(Sub() form.cmdAddContract.PerformClick(), Function(f) FillContract(f, "PTC2", "PT-A2", "la2", "secret22"))
-        Answer(Sub() form.cmdEditContract.PerformClick(), Function(f) FillContract(f, "", "", "la2-new", ""))
+        TestHome.AnswerDialogs(Sub() form.cmdAddContract.PerformClick(), Function(f) FillContract(f, "PTC2", "PT-A2", "la2", "secret22"))
+        TestHome.AnswerDialogs(Sub() form.cmdEditContract.PerformClick(), Function(f) FillContract(f, "", "", "la2-new", ""))
         form.TDBGridContract.Bookmark = 0
         form.cmdRemoveContract.PerformClick()
         Assert.Equal({"PTC2"}, Codes(form.TDBGridContract))
@@ -251,7 +221,7 @@ Public Class PartnersTests
         Dim result As DialogResult
         ' OK is clicked from the dialog's own loop (so that the timer answers the box); a dialog that
         ' stays open is closed as Abort a moment later.
-        Dim texts As List(Of String) = Answer(Sub() result = dialog.ShowDialog(),
+        Dim texts As List(Of String) = TestHome.AnswerDialogs(Sub() result = dialog.ShowDialog(),
                                               Function(f)
                                                   If f IsNot dialog Then Return DialogResult.OK
                                                   dialog.BeginInvoke(New Action(Sub()
@@ -277,7 +247,7 @@ Public Class PartnersTests
         Dim form As frmPartner = OpenPartner("PTA", 1)
         Dim file As String = Path.Combine(GUIDta.GGlobal.GBasicGBGlobal_definst.GB.GLocalPath, "Log", "PartnerContracts.txt")
 
-        Answer(Sub() form.cmdPrint.PerformClick(), DialogResult.OK)
+        TestHome.AnswerDialogs(Sub() form.cmdPrint.PerformClick(), DialogResult.OK)
 
         Dim lines As String() = IO.File.ReadAllLines(file)
         Assert.StartsWith("Demo Mountain Lifts - Partner Alpha shop - ", lines(0))
@@ -290,7 +260,7 @@ Public Class PartnersTests
     <Fact>
     Public Sub B2BLinksSortPrintAndSave()
         Dim form As frmPartner = OpenPartner("PTA", 2)
-        Answer(Sub() form.cmdAddB2B.PerformClick(), Function(f) FillB2B(f, "CC002", "S-B"))
+        TestHome.AnswerDialogs(Sub() form.cmdAddB2B.PerformClick(), Function(f) FillB2B(f, "CC002", "S-B"))
         TestHome.Invoke(form, "TDBGridB2B_HeadClick", form.TDBGridB2B, New ColEventArgs(2))
         Assert.Equal({"CC001", "CC002"}, Codes(form.TDBGridB2B))
         TestHome.Invoke(form, "TDBGridB2B_HeadClick", form.TDBGridB2B, New ColEventArgs(2))
@@ -312,20 +282,20 @@ Public Class PartnersTests
     <Fact>
     Public Sub ContractListCreatesEditsAndDeletes()
         Dim list As frmContractList = Shown(New frmContractList)
-        Answer(Sub() list.cmdNew.PerformClick(), Function(f) FillContractForm(f, "PTC3", "Month"))
+        TestHome.AnswerDialogs(Sub() list.cmdNew.PerformClick(), Function(f) FillContractForm(f, "PTC3", "Month"))
         Assert.Equal("PTC3", list.TDBGrid1.Columns(0).Text.Trim())
-        Answer(Sub() list.cmdOpen.PerformClick(), Function(f) FillContractForm(f, "", "Month pass"))
+        TestHome.AnswerDialogs(Sub() list.cmdOpen.PerformClick(), Function(f) FillContractForm(f, "", "Month pass"))
         Assert.Equal("Month pass|WEBM", CStr(GDatabase.Scalar("SELECT Label || '|' || CashDeskModelCode FROM Contract WHERE Code='PTC3'")))
 
         ClickRow(list.TDBGrid1, "PTC1")
         Dim linked As New List(Of String)
-        Dim texts As List(Of String) = Answer(Sub() list.cmdDelete.PerformClick(), DeleteList(DialogResult.Cancel, linked))
+        Dim texts As List(Of String) = TestHome.AnswerDialogs(Sub() list.cmdDelete.PerformClick(), DeleteList(DialogResult.Cancel, linked))
         Assert.Equal({"Partner PTA Alpha shop", "Partner PTB Beta shop"}, linked)
         Assert.StartsWith("Suppression de PTC1 annulée.", texts.Last())
         Assert.Equal(1, Count("SELECT COUNT(*) FROM Contract WHERE Code='PTC1'"))
 
         ClickRow(list.TDBGrid1, "PTC1")
-        Answer(Sub() list.cmdDelete.PerformClick(), DeleteList(DialogResult.OK, New List(Of String)))
+        TestHome.AnswerDialogs(Sub() list.cmdDelete.PerformClick(), DeleteList(DialogResult.OK, New List(Of String)))
         Assert.Equal(0, Count("SELECT COUNT(*) FROM Contract WHERE Code='PTC1'") + Count("SELECT COUNT(*) FROM PartnerContract WHERE Contract_Code='PTC1'"))
         Assert.DoesNotContain("PTC1", Codes(list.TDBGrid1))
     End Sub

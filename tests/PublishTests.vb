@@ -66,26 +66,12 @@ Public Class PublishTests
         Return CStr(GDatabase.Scalar("SELECT LastPublishState || '|' || IFNULL(LastPublishDate, '') FROM PartnerContract WHERE Partner_Code=@p0 AND Contract_Code=@p1", partner, contract))
     End Function
 
-    ' Runs the action and answers every modal window; returns the message boxes' texts (Mono's box
-    ' draws its text itself, so it is read from its field). onWindow may fill a window first.
+    ' Runs the action and answers every modal window with OK; onWindow may fill a window first.
     Private Shared Function Answer(ByVal action As Action, Optional ByVal onWindow As Action(Of Form) = Nothing) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                                       Dim field As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                       texts.Add(If(field Is Nothing, box.Text, CStr(field.GetValue(box))))
-                                       If onWindow IsNot Nothing Then onWindow(box)
-                                       box.DialogResult = DialogResult.OK
-                                   Next
-                               End Sub
-        timer.Start()
-        Try
-            action()
-        Finally
-            timer.Stop()
-        End Try
-        Return texts
+        Return TestHome.AnswerDialogs(action, Function(f)
+                                                  If onWindow IsNot Nothing Then onWindow(f)
+                                                  Return DialogResult.OK
+                                              End Function)
     End Function
 
     ' PB9's form on its contracts tab with every row selected (Ctrl+A), then Publish.

@@ -37,18 +37,20 @@ Public Class TestHome
         Return target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args)
     End Function
 
-    ' Runs the action; every dialog it opens (message box, prompt) is answered with the given button
-    ' and its texts are returned.
-    Public Shared Function AnswerDialogs(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim known As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+    ' Runs the action; each modal window it opens is handed once to onWindow, which may fill it and
+    ' gives the answer (None: the window closes itself). Returns the windows' texts (Mono's message
+    ' box draws its text itself, so it is read from its field).
+    Public Shared Function AnswerDialogs(ByVal action As Action, ByVal onWindow As Func(Of Form, DialogResult)) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If f.Modal AndAlso Not known.Contains(f) Then
-                                           seen.Add(f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
-                                           f.DialogResult = answer
-                                       End If
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso Not seen.Contains(f)).ToList()
+                                       seen.Add(box)
+                                       Dim field As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                       texts.Add(If(field Is Nothing, box.Text, CStr(field.GetValue(box))))
+                                       Dim result As DialogResult = onWindow(box)
+                                       If result <> DialogResult.None Then box.DialogResult = result
                                    Next
                                End Sub
         timer.Start()
@@ -57,6 +59,10 @@ Public Class TestHome
         Finally
             timer.Stop()
         End Try
-        Return seen
+        Return texts
+    End Function
+
+    Public Shared Function AnswerDialogs(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
+        Return AnswerDialogs(action, Function(f) answer)
     End Function
 End Class

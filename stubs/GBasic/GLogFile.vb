@@ -36,7 +36,9 @@ Namespace GBasic
         ' withTime puts the date and time before the text; newLine ends the line.
         Public Sub Log(ByVal text As String, Optional ByVal withTime As Boolean = True, Optional ByVal newLine As Boolean = True)
             Dim line As String = If(withTime, Now.ToString("yyyy-MM-dd HH:mm:ss") & " ", "") & text & If(newLine, Environment.NewLine, "")
-            File.AppendAllText(mPath, line)
+            Using writer As New StreamWriter(New FileStream(mPath, FileMode.Append, FileAccess.Write, FileShare.ReadWrite))
+                writer.Write(line)
+            End Using
         End Sub
 
         ' Each Log call already closed the file: nothing stays open to close here.
