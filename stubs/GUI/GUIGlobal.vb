@@ -198,7 +198,8 @@ Namespace GUI
         ' Sends the mail by SMTP; False (with the error set) when it could not be sent.
         Public Shared Function SendToEMail(ByVal param As MSMailParam) As Boolean
             Try
-                Using mail As New Net.Mail.MailMessage
+                ' Mono's MailMessage.Dispose leaves the attachments' files open: the collection closes them.
+                Using mail As New Net.Mail.MailMessage, attachments As Net.Mail.AttachmentCollection = mail.Attachments
                     mail.From = New Net.Mail.MailAddress(param.MSMail_From)
                     For Each address As String In param.MSMail_ToList.Split(";"c)
                         If address.Trim() <> "" Then mail.To.Add(address.Trim())
