@@ -301,7 +301,8 @@ Public Class ConfigTests
         status = check.ToolStripStatusLabel.Text
         Dim rows As New List(Of String)
         For row As Integer = 0 To check.tdbgDef.VisibleRows - 1
-            rows.Add(String.Join("|", Enumerable.Range(0, 6).Select(Function(c) check.tdbgDef.Columns(c).CellText(row))))
+            Dim r As Integer = row
+            rows.Add(String.Join("|", Enumerable.Range(0, 6).Select(Function(c) check.tdbgDef.Columns(c).CellText(r))))
         Next
         Return rows
     End Function

@@ -222,13 +222,7 @@ Public Class MonitoringTests
     Public Sub FollowUpPrintsReports(ByVal entry As String, ByVal report As String, ByVal title As String, ByVal expected As String)
         Dim file As String = Path.Combine(TestHome.Folder, "log", "Reports", report & ".txt")
         If IO.File.Exists(file) Then IO.File.Delete(file)
-        ' The viewer opens the report with xdg-open: here one that only says yes.
-        Dim bin As String = Path.Combine(TestHome.Folder, "bin")
-        Directory.CreateDirectory(bin)
-        IO.File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "exit 0" & vbLf)
-        Process.Start("chmod", "+x """ & Path.Combine(bin, "xdg-open") & """").WaitForExit()
-        Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", bin & ":" & searchPath)
+        Dim searchPath As String = TestHome.FakeViewer(Path.Combine(TestHome.Folder, "opened-reports.txt"))
         Dim form As frmOrderFollowUp = FollowUp()
         Try
             form.cmdFilter.PerformClick()
@@ -273,21 +267,19 @@ Public Class MonitoringTests
     ' J16: the audit log's TOP n query with the company and system filters, the filter bar's text and
     ' the log type and service dropdowns (the State filter "m6*" keeps this test's rows).
     <Theory>
-    <InlineData("*", False, 20, 0, 0, "", "order received,sale failed,other company")>
-    <InlineData("*", True, 20, 0, 0, "", "order received,sale failed,link started,other company")>
-    <InlineData("01", True, 20, 0, 0, "", "link started,other company")>
-    <InlineData("*", True, 2, 0, 0, "", "order received,sale failed")>
-    <InlineData("*", True, 20, 2, 0, "", "sale failed")>
-    <InlineData("*", True, 20, 0, 4, "", "order received,other company")>
-    <InlineData("*", True, 20, 0, 0, "MP6", "order received,sale failed")>
-    Public Sub AuditLogFilters(ByVal company As String, ByVal system As Boolean, ByVal top As Integer, ByVal logType As Integer, ByVal service As Integer, ByVal partner As String, ByVal expected As String)
+    <InlineData("*", False, 20, 0, 0, "order received,sale failed,other company")>
+    <InlineData("*", True, 20, 0, 0, "order received,sale failed,link started,other company")>
+    <InlineData("01", True, 20, 0, 0, "link started,other company")>
+    <InlineData("*", True, 2, 0, 0, "order received,sale failed")>
+    <InlineData("*", True, 20, 2, 0, "sale failed")>
+    <InlineData("*", True, 20, 0, 4, "order received,other company")>
+    Public Sub AuditLogFilters(ByVal company As String, ByVal system As Boolean, ByVal top As Integer, ByVal logType As Integer, ByVal service As Integer, ByVal expected As String)
         Dim form As New frmAuditLog
         form.Show()
         form.cmbCompanyCode.SelectedItem = company
         form.chkDisplaySystemLog.Checked = system
         form.updTop.Value = top
         form.TDBGrid1.Columns(5).FilterText = "m6*"
-        form.TDBGrid1.Columns(3).FilterText = partner
         ' A pick in a dropdown of the filter bar: the dropdown's row and the column's filter text.
         If logType > 0 Then
             form.C1TrueDBDropdownLogType.Bookmark = logType

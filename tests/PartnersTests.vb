@@ -11,7 +11,7 @@ Public Class PartnersTests
     Implements IDisposable
 
     Private Shared ReadOnly Opened As String = Path.Combine(TestHome.Folder, "opened-partners.txt")
-    Private ReadOnly searchPath As String = Environment.GetEnvironmentVariable("PATH")
+    Private ReadOnly searchPath As String
     Private ReadOnly forms As New List(Of Form)
 
     Public Sub New()
@@ -22,12 +22,7 @@ Public Class PartnersTests
         GDatabase.Execute("INSERT INTO PartnerContract (Partner_CompanyCode, Partner_Code, Contract_CompanyCode, Contract_Code, ClientID, Login, Password, LastPublishState) VALUES " &
                           "('01', 'PTA', '01', 'PTC1', 'PT-A1', 'la', 'secret1', 1), ('01', 'PTB', '01', 'PTC1', 'PT-B1', 'lb', 'secret2', 1), ('02', 'PTX', '02', 'PTC9', 'PT-SAME', 'same', 'secret77', 1)")
         GDatabase.Execute("INSERT INTO PartnerB2B (Partner_CompanyCode, Partner_Code, ContracCustomer_CompanyCode, ContractCustomer_Code, TicketSellerID) VALUES ('01', 'PTA', '01', 'CC001', 'S-A')")
-        ' The viewer: an xdg-open that notes the file it was asked to open.
-        Dim bin As String = Path.Combine(TestHome.Folder, "bin-partners")
-        Directory.CreateDirectory(bin)
-        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "[ -f ""$1"" ] || exit 2" & vbLf & "echo ""$1"" >> """ & Opened & """" & vbLf)
-        Process.Start("chmod", "+x """ & Path.Combine(bin, "xdg-open") & """").WaitForExit()
-        Environment.SetEnvironmentVariable("PATH", bin & ":" & searchPath)
+        searchPath = TestHome.FakeViewer(Opened)
         If File.Exists(Opened) Then File.Delete(Opened)
         TestHome.LoginAs("01", "ADMIN", "admin01")
     End Sub

@@ -1,4 +1,3 @@
-Imports System.Collections.ObjectModel
 Imports System.IO
 Imports System.Reflection
 Imports GData
@@ -13,7 +12,7 @@ Public Class PublishTests
 
     Private Shared ReadOnly Platform As String = Path.Combine(TestHome.Folder, "DTA", "Platform")
     Private Shared ReadOnly Opened As String = Path.Combine(TestHome.Folder, "opened.txt")
-    Private ReadOnly searchPath As String = Environment.GetEnvironmentVariable("PATH")
+    Private ReadOnly searchPath As String
     Private form As frmPartner
 
     Public Sub New()
@@ -41,13 +40,7 @@ Public Class PublishTests
         For Each file As String In {Opened, Report("PB9"), Report("PP")}
             If IO.File.Exists(file) Then IO.File.Delete(file)
         Next
-        ' The viewer: an xdg-open that notes the file it was asked to open (and fails, as the real
-        ' one, on a missing file).
-        Dim bin As String = Path.Combine(TestHome.Folder, "bin-publish")
-        Directory.CreateDirectory(bin)
-        IO.File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "[ -f ""$1"" ] || exit 2" & vbLf & "echo ""$1"" >> """ & Opened & """" & vbLf)
-        Process.Start("chmod", "+x """ & Path.Combine(bin, "xdg-open") & """").WaitForExit()
-        Environment.SetEnvironmentVariable("PATH", bin & ":" & searchPath)
+        searchPath = TestHome.FakeViewer(Opened)
         TestHome.LoginAs("01", "ADMIN", "admin01")
     End Sub
 
@@ -183,7 +176,7 @@ Public Class PublishTests
         Dim mail As String
         Using sink As New SmtpSink
             GDatabase.Execute("UPDATE Company SET MailServerPort=@p0 WHERE Code='P4'", sink.Port)
-            AsCompany(Sub() GetType(GGlobal).GetMethod("RunAuto", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, New Object() {New ReadOnlyCollection(Of String)(commandLine.Split(" "c))}))
+            TestHome.RunAuto(commandLine)
             mail = sink.Mail(If(recipient Is Nothing, 300, 5000))
         End Using
         Assert.EndsWith(lastLine, File.ReadAllLines(LastRunLog()).Last())
@@ -192,22 +185,6 @@ Public Class PublishTests
         Else
             Assert.Contains("RCPT TO:<" & recipient & ">", mail)
         End If
-    End Sub
-
-    ' Runs the action with new company and cashier objects (filled by the action) and puts back the
-    ' logged-in ones; with a code, the company is that one.
-    Private Shared Sub AsCompany(ByVal action As Action, Optional ByVal code As String = Nothing)
-        Dim company As GCompany = GGlobal.UI.Company, cashier As GCashier = GGlobal.UI.Cashier, config As GDta.GConfig = GGlobal.DTAConfig
-        GGlobal.UI.Company = New GCompany
-        GGlobal.UI.Cashier = New GCashier
-        If code IsNot Nothing Then GGlobal.UI.Company.Code.Value = code
-        Try
-            action()
-        Finally
-            GGlobal.UI.Company = company
-            GGlobal.UI.Cashier = cashier
-            GGlobal.DTAConfig = config
-        End Try
     End Sub
 
     ' TestDomain: 0 when the favourite domain is the company's (its contractor's, or in multi-activity
@@ -224,7 +201,7 @@ Public Class PublishTests
     Public Sub TestDomainOutcomes(ByVal company As String, ByVal domain As Integer, ByVal expected As Integer, ByVal labels As String)
         Dim result As Integer
         Dim text As String = ""
-        AsCompany(Sub() result = GGlobal.TestDomain(domain, "ANY", text), company)
+        TestHome.AsCompany(Sub() result = GGlobal.TestDomain(domain, "ANY", text), company)
         Assert.Equal(expected, result)
         Assert.Equal(labels, text)
     End Sub

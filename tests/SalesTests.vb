@@ -1,7 +1,5 @@
-Imports System.Collections.ObjectModel
 Imports System.Data
 Imports System.IO
-Imports System.Reflection
 Imports GData
 Imports GUIDta
 
@@ -35,26 +33,6 @@ Public Class SalesTests
         Return String.Join(",", GDatabase.GetTable("SELECT Id FROM WebOrder WHERE CompanyCode='S5' AND IntegrationDate IS NOT NULL ORDER BY Id").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
     End Function
 
-    ' Runs the action as company S5 and puts back the logged-in company, cashier and config.
-    Private Shared Sub AsS5(ByVal action As Action)
-        Dim company As GCompany = GGlobal.UI.Company, cashier As GCashier = GGlobal.UI.Cashier, config As GDta.GConfig = GGlobal.DTAConfig
-        GGlobal.UI.Company = New GCompany
-        GGlobal.UI.Cashier = New GCashier
-        Try
-            GGlobal.GDataGDGlobal_definst.GD.FindCompany(New GBasic.GBString("S5"), GGlobal.UI.Company)
-            action()
-        Finally
-            GGlobal.UI.Company = company
-            GGlobal.UI.Cashier = cashier
-            GGlobal.DTAConfig = config
-        End Try
-    End Sub
-
-    Private Shared Sub RunAuto(ByVal commandLine As String)
-        Dim args As New ReadOnlyCollection(Of String)(commandLine.Split(" "c))
-        AsS5(Sub() GetType(GGlobal).GetMethod("RunAuto", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, New Object() {args}))
-    End Sub
-
     ' J14: the menu's dialog runs frmSaleGeneration for the ticked contracts (none: all), the date and
     ' the all-orders flag; the generation window shows the generator's events and the outcome.
     <Theory>
@@ -64,7 +42,7 @@ Public Class SalesTests
         Dim title As String = Nothing
         Dim tree As New List(Of String)
         Dim form As frmSaleFollowUp = Nothing
-        AsS5(Sub()
+        TestHome.AsCompany(Sub()
                  form = New frmSaleFollowUp
                  form.Show()
                  For i As Integer = 0 To form.lstContracts.Items.Count - 1
@@ -90,7 +68,7 @@ Public Class SalesTests
                                         End Sub
                  timer.Start()
                  form.cmdOK.PerformClick()
-             End Sub)
+             End Sub, "S5")
         Assert.Equal(expected, Integrated())
         Assert.Equal(outcome, title)
         Assert.Equal(DialogResult.OK, form.DialogResult)
@@ -110,7 +88,7 @@ Public Class SalesTests
             Directory.CreateDirectory(Path.GetDirectoryName(LockPath))
             File.WriteAllText(LockPath, If(content = "own", GGlobal.GBasicGBGlobal_definst.GB.GetLockKey(), content))
         End If
-        RunAuto("S5")
+        TestHome.RunAuto("S5")
         Assert.Equal(expected, Integrated())
         Assert.Equal(lockLeft, File.Exists(LockPath))
     End Sub
@@ -123,7 +101,7 @@ Public Class SalesTests
     <InlineData("S5 catalog=C5B;C5A accdate=-1", "A1")>
     <InlineData("S5 catalog=NONE accdate=-3", "")>
     Public Sub AutoArguments(ByVal commandLine As String, ByVal expected As String)
-        RunAuto(commandLine)
+        TestHome.RunAuto(commandLine)
         Assert.Equal(expected, Integrated())
     End Sub
 

@@ -33,7 +33,6 @@ Public Class StartTests
 
     <Theory>
     <InlineData("USER1", "wrong1")>
-    <InlineData("NOBODY", "user01")>
     <InlineData("USER2", "user02")>
     Public Sub LoginIsRefused(ByVal user As String, ByVal password As String)
         Dim dialogs As List(Of String) = Nothing

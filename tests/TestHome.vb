@@ -33,6 +33,42 @@ Public Class TestHome
         GDta.GGDta.GetConfig(UI.Company.Code, GUIDta.GGlobal.DTAConfig)
     End Sub
 
+    ' Puts first on PATH an xdg-open that notes each file it is asked to open in the record file (and
+    ' fails, as the real one, on a missing file); returns the PATH to put back.
+    Public Shared Function FakeViewer(ByVal record As String) As String
+        Dim bin As String = Path.Combine(Folder, "bin")
+        Directory.CreateDirectory(bin)
+        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "[ -f ""$1"" ] || exit 2" & vbLf & "echo ""$1"" >> """ & record & """" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(bin, "xdg-open") & """").WaitForExit()
+        Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & searchPath)
+        Return searchPath
+    End Function
+
+    ' Runs the action with new company and cashier objects and puts back the logged-in ones and the DTA
+    ' config; with a code, the company is that one (read from the database when it is there).
+    Public Shared Sub AsCompany(ByVal action As Action, Optional ByVal code As String = Nothing)
+        Dim company As GData.GCompany = GUIDta.GGlobal.UI.Company, cashier As GData.GCashier = GUIDta.GGlobal.UI.Cashier, config As GDta.GConfig = GUIDta.GGlobal.DTAConfig
+        GUIDta.GGlobal.UI.Company = New GData.GCompany
+        GUIDta.GGlobal.UI.Cashier = New GData.GCashier
+        Try
+            If code IsNot Nothing Then
+                GUIDta.GGlobal.UI.Company.Code.Value = code
+                GUIDta.GGlobal.GDataGDGlobal_definst.GD.FindCompany(New GBasic.GBString(code), GUIDta.GGlobal.UI.Company)
+            End If
+            action()
+        Finally
+            GUIDta.GGlobal.UI.Company = company
+            GUIDta.GGlobal.UI.Cashier = cashier
+            GUIDta.GGlobal.DTAConfig = config
+        End Try
+    End Sub
+
+    ' The automatic run of the command line (company first), as the program's start makes it.
+    Public Shared Sub RunAuto(ByVal commandLine As String)
+        AsCompany(Sub() GetType(GUIDta.GGlobal).GetMethod("RunAuto", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, New Object() {New ObjectModel.ReadOnlyCollection(Of String)(commandLine.Split(" "c))}))
+    End Sub
+
     Public Shared Function Invoke(ByVal target As Object, ByVal method As String, ByVal ParamArray args() As Object) As Object
         Return target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args)
     End Function

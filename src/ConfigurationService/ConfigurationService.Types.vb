@@ -80,18 +80,6 @@ Namespace ConfigurationService
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.skidata.com/dta/management/v7/configurationdata")>  _
     Public Class ChipType
-
-        Private codeField As String
-
-        '''<remarks/>
-        Public Property Code() As String
-            Get
-                Return Me.codeField
-            End Get
-            Set
-                Me.codeField = value
-            End Set
-        End Property
     End Class
 
     '''<remarks/>
@@ -101,18 +89,6 @@ Namespace ConfigurationService
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.skidata.com/dta/management/v7/configurationdata")>  _
     Public Class IdentificationType
-
-        Private idField As String
-
-        '''<remarks/>
-        Public Property Id() As String
-            Get
-                Return Me.idField
-            End Get
-            Set
-                Me.idField = value
-            End Set
-        End Property
     End Class
 
     '''<remarks/>
@@ -122,18 +98,6 @@ Namespace ConfigurationService
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.skidata.com/dta/management/v7/configurationdata")>  _
     Public Class ClientGroupType
-
-        Private idField As String
-
-        '''<remarks/>
-        Public Property Id() As String
-            Get
-                Return Me.idField
-            End Get
-            Set
-                Me.idField = value
-            End Set
-        End Property
     End Class
 
     '''<remarks/>
@@ -143,18 +107,6 @@ Namespace ConfigurationService
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.skidata.com/dta/management/v7/configurationdata")>  _
     Public Class Plugin
-
-        Private idField As String
-
-        '''<remarks/>
-        Public Property Id() As String
-            Get
-                Return Me.idField
-            End Get
-            Set
-                Me.idField = value
-            End Set
-        End Property
     End Class
 
     '''<remarks/>
@@ -164,30 +116,6 @@ Namespace ConfigurationService
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.skidata.com/dta/management/v7/configurationdata")>  _
     Public Class [Property]
-
-        Private nameField As String
-
-        Private valueField As String
-
-        '''<remarks/>
-        Public Property Name() As String
-            Get
-                Return Me.nameField
-            End Get
-            Set
-                Me.nameField = value
-            End Set
-        End Property
-
-        '''<remarks/>
-        Public Property Value() As String
-            Get
-                Return Me.valueField
-            End Get
-            Set
-                Me.valueField = value
-            End Set
-        End Property
     End Class
 
     '''<remarks/>

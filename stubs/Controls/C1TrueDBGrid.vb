@@ -51,12 +51,6 @@ Namespace C1.Win.C1TrueDBGrid
 
     Public Class RowColChangeEventArgs
         Inherits EventArgs
-        Public ReadOnly LastRow As Integer
-        Public ReadOnly LastCol As Integer
-        Public Sub New(ByVal lastRow As Integer, ByVal lastCol As Integer)
-            Me.LastRow = lastRow
-            Me.LastCol = lastCol
-        End Sub
     End Class
 
     Public Class CancelEventArgs
@@ -372,12 +366,6 @@ Namespace C1.Win.C1TrueDBGrid
                                   End Sub
         End Sub
 
-        Public ReadOnly Property DataColumn As C1DataColumn
-            Get
-                Return mColumn
-            End Get
-        End Property
-
         Public Property Width As Integer
             Get
                 Return mColumn.Width
@@ -479,7 +467,6 @@ Namespace C1.Win.C1TrueDBGrid
         Private ReadOnly mGrid As C1TrueDBGrid
         Public ReadOnly Property DisplayColumns As C1DisplayColumnCollection
         Public ReadOnly Property HighLightRowStyle As New Style
-        Public Property FetchRowStyles As Boolean
         Public Property FilterBorderStyle As Border3DStyle
 
         Friend Sub New(ByVal grid As C1TrueDBGrid)
@@ -495,6 +482,15 @@ Namespace C1.Win.C1TrueDBGrid
             End Get
             Set(ByVal value As Boolean)
                 mGrid.ExtendRightColumn = value
+            End Set
+        End Property
+
+        Public Property FetchRowStyles As Boolean
+            Get
+                Return mGrid.FetchRowStyles
+            End Get
+            Set(ByVal value As Boolean)
+                mGrid.FetchRowStyles = value
             End Set
         End Property
 
@@ -539,7 +535,6 @@ Namespace C1.Win.C1TrueDBGrid
         Private mSplits As SplitCollection
         Private mDataSource As Object
         Private mPosition As Integer
-        Private mLastCol As Integer
         Private mMoving As Boolean
         Private mMarqueeStyle As MarqueeEnum = MarqueeEnum.FloatingEditor
         Private mAllowSort As Boolean
@@ -655,7 +650,7 @@ Namespace C1.Win.C1TrueDBGrid
             If position < 0 OrElse position >= Rows.Count Then position = 0
             If Rows.Count > 0 Then Bookmark = position Else mPosition = 0
             mMoving = False
-            If Rows.Count > 0 Then RaiseEvent RowColChange(Me, New RowColChangeEventArgs(-1, -1))
+            If Rows.Count > 0 Then RaiseEvent RowColChange(Me, New RowColChangeEventArgs)
         End Sub
 
         Public Property Bookmark As Integer
@@ -670,21 +665,15 @@ Namespace C1.Win.C1TrueDBGrid
                         Dim first As DataGridViewColumn = VisibleColumns.FirstOrDefault()
                         col = If(first Is Nothing, -1, first.Index)
                     End If
-                    If col >= 0 Then
-                        CurrentCell = Rows(value).Cells(col)
-                        mPosition = value
-                    End If
+                    If col >= 0 Then CurrentCell = Rows(value).Cells(col)
                 End If
             End Set
         End Property
 
-        Public Property Row As Integer
+        Public ReadOnly Property Row As Integer
             Get
                 Return mPosition
             End Get
-            Set(ByVal value As Integer)
-                Bookmark = value
-            End Set
         End Property
 
         Public ReadOnly Property VisibleRows As Integer
@@ -960,14 +949,11 @@ Namespace C1.Win.C1TrueDBGrid
         Protected Overrides Sub OnCurrentCellChanged(ByVal e As EventArgs)
             MyBase.OnCurrentCellChanged(e)
             If CurrentCell Is Nothing OrElse mMoving Then Exit Sub
-            Dim lastRow As Integer = mPosition
-            Dim lastCol As Integer = mLastCol
             mPosition = CurrentCell.RowIndex
-            mLastCol = CurrentCell.ColumnIndex
             If mUserMoves > 0 Then
-                If mPendingChange Is Nothing Then mPendingChange = New RowColChangeEventArgs(lastRow, lastCol)
+                If mPendingChange Is Nothing Then mPendingChange = New RowColChangeEventArgs
             Else
-                RaiseEvent RowColChange(Me, New RowColChangeEventArgs(lastRow, lastCol))
+                RaiseEvent RowColChange(Me, New RowColChangeEventArgs)
             End If
         End Sub
 
@@ -1031,7 +1017,7 @@ Namespace C1.Win.C1TrueDBGrid
                 e.Value = text
                 e.FormattingApplied = True
             End If
-            If FetchRowStyles OrElse Splits(0).FetchRowStyles Then
+            If FetchRowStyles Then
                 Dim args As New FetchRowStyleEventArgs(e.RowIndex)
                 RaiseEvent FetchRowStyle(Me, args)
                 args.CellStyle.CopyColorsTo(e.CellStyle)

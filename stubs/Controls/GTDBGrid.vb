@@ -12,8 +12,6 @@ Namespace GUI
 
         ' The SQL of the list.
         Public Property Req As String
-        ' The connection name given to Init; the one query path of the stand-in serves every name.
-        Public Property DSN As String
 
         Public Property List As C1.Win.C1TrueDBGrid.C1TrueDBGrid
             Get
@@ -37,8 +35,8 @@ Namespace GUI
 
         ' Loads Req into List. extendColumn: the column that takes the width left over (the last one
         ' when past the end). widthRatio is kept for the callers' shape; the grid sizes itself.
+        ' The one query path of the stand-in serves every connection name (dsn).
         Public Sub Init(ByVal dsn As String, ByVal extendColumn As Integer, ByVal widthRatio As Double)
-            Me.DSN = dsn
             mExtendColumn = extendColumn
             ' A list shows its query; its cells are not edited.
             mList.AllowUpdate = False

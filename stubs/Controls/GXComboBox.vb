@@ -48,12 +48,6 @@ Namespace GXComboBox
             mInitializing = False
         End Sub
 
-        Protected ReadOnly Property Initializing As Boolean
-            Get
-                Return mInitializing
-            End Get
-        End Property
-
         ' Replaces the entries, keeping the selected code when it is still there.
         Protected Sub FillEntries(ByVal newEntries As IEnumerable(Of Entry))
             Dim code As String = SelectedCode

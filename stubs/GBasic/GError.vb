@@ -51,10 +51,6 @@ Namespace GBasic
             Me.MoreDetails = moreDetails
         End Sub
 
-        Public Sub Clear()
-            InitWithString("", GDeclaration.EErrorLevel.ENone, "", "")
-        End Sub
-
         Public Overrides Function ToString() As String
             Return message.Message & If(Info <> "", " [" & Info & "]", "")
         End Function

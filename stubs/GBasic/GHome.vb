@@ -7,5 +7,10 @@ Namespace GBasic
                 Return Environment.GetEnvironmentVariable("GUIDTA_HOME")
             End Get
         End Property
+
+        ' A path under the home folder.
+        Public Shared Function PathOf(ByVal ParamArray parts() As String) As String
+            Return IO.Path.Combine(If(Folder, ""), IO.Path.Combine(parts))
+        End Function
     End Class
 End Namespace

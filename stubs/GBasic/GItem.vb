@@ -20,10 +20,6 @@ Namespace GBasic
         Public ReadOnly Property ShowCode As Boolean
         Public ReadOnly Property ShowSuffix As Boolean
 
-        Public Sub New()
-            Me.New(True, False)
-        End Sub
-
         Public Sub New(ByVal showCode As Boolean, ByVal showSuffix As Boolean)
             Me.ShowCode = showCode
             Me.ShowSuffix = showSuffix
@@ -42,12 +38,6 @@ Namespace GBasic
         Public ReadOnly Property EOF As Boolean
             Get
                 Return mRow >= mTable.Rows.Count
-            End Get
-        End Property
-
-        Public ReadOnly Property RowCount As Integer
-            Get
-                Return mTable.Rows.Count
             End Get
         End Property
 

@@ -15,7 +15,7 @@ Namespace GBasic
                 Return False
             End If
             Try
-                GBasicCS.Tool.OpenWithViewer(FileName)
+                GBasicCS.Tool.ShowTextFileInBrowser(FileName)
                 Return True
             Catch ex As Exception
                 GError.Current.InitWithString(ex.Message, GDeclaration.EErrorLevel.EError, "GMHelp", "Display")

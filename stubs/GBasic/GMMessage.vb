@@ -76,19 +76,6 @@ Namespace GBasic
             mItems.Add(item, key, before, after)
         End Sub
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return mItems.Count
-            End Get
-        End Property
-
-        ' 1-based, as a VB Collection.
-        Default Public ReadOnly Property Item(ByVal index As Object) As GMessage
-            Get
-                Return CType(mItems(index), GMessage)
-            End Get
-        End Property
-
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return mItems.GetEnumerator()
         End Function

@@ -38,7 +38,6 @@ Namespace GBasic
         ' LIKE criteria from a value typed with * or ? jokers; "withEgal" adds the operator.
         Public Function TranslateLikeCriteria(ByVal withOperator As Boolean) As String
             Dim pattern As String = Value.Replace("*", "%").Replace("?", "_")
-            If pattern.IndexOf("%") < 0 AndAlso pattern.IndexOf("_") < 0 Then pattern &= "%"
             Return If(withOperator, " LIKE ", "") & VBtoSQL(pattern)
         End Function
 
@@ -119,30 +118,6 @@ Namespace GBasic
 
         Public Sub SQLToVB(ByVal field As Object)
             Value = If(IsDBNull(field) OrElse field Is Nothing, 0, CInt(field))
-        End Sub
-
-        Public Overrides Function ToString() As String
-            Return Value.ToString()
-        End Function
-    End Class
-
-    Public Class GBLong
-        Public Property Value As Long
-
-        Public Sub SQLToVB(ByVal field As Object)
-            Value = If(IsDBNull(field) OrElse field Is Nothing, 0, CLng(field))
-        End Sub
-
-        Public Overrides Function ToString() As String
-            Return Value.ToString()
-        End Function
-    End Class
-
-    Public Class GBShort
-        Public Property Value As Short
-
-        Public Sub SQLToVB(ByVal field As Object)
-            Value = If(IsDBNull(field) OrElse field Is Nothing, 0S, CShort(field))
         End Sub
 
         Public Overrides Function ToString() As String

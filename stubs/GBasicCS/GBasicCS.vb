@@ -61,14 +61,9 @@ Namespace GBasicCS
     End Class
 
     Public Class Tool
-        ' Opens the text file with the system's viewer.
+        ' Opens the file with the system's viewer: Process.Start with the file on Windows, xdg-open
+        ' elsewhere ("\" becomes "/"); an xdg-open that soon ends in failure (no viewer found) raises the error.
         Public Shared Sub ShowTextFileInBrowser(ByVal path As String)
-            OpenWithViewer(path)
-        End Sub
-
-        ' Process.Start with the file on Windows, xdg-open elsewhere ("\" becomes "/"); an xdg-open
-        ' that soon ends in failure (no viewer found) raises the error.
-        Public Shared Sub OpenWithViewer(ByVal path As String)
             If Environment.OSVersion.Platform = PlatformID.Win32NT Then
                 Process.Start(path)
                 Return

@@ -31,8 +31,7 @@ Namespace GData
         Public Function Translate(ByVal sql As String) As String
             Dim top As Match = Regex.Match(sql, "^\s*SELECT\s+TOP\s+(\d+)\s+", RegexOptions.IgnoreCase)
             If top.Success Then
-                sql = "SELECT " & sql.Substring(top.Length)
-                sql = New Regex("(\s+ORDER\s+BY\s+[^)]*)?\s*;?\s*$", RegexOptions.IgnoreCase).Replace(sql, "$1 LIMIT " & top.Groups(1).Value, 1)
+                sql = "SELECT " & sql.Substring(top.Length).TrimEnd().TrimEnd(";"c) & " LIMIT " & top.Groups(1).Value
             End If
             Return Regex.Replace(sql, "\s*\+\s*(?='(?:[^']|'')*')|(?<='(?:[^']|'')*')\s*\+\s*", "||")
         End Function

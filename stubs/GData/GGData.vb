@@ -12,8 +12,7 @@ Namespace GData
     Public Class GGData
 
         ' ISO codes of each EListLanguage value (index = value), used to read a language name.
-        Private Shared ReadOnly LanguageCodes2 As String() = {"", "it", "fr", "de", "en", "es", "nl"}
-        Private Shared ReadOnly LanguageCodes3 As String() = {"", "ita", "fra", "deu", "eng", "spa", "nld"}
+        Private Shared ReadOnly LanguageCodes As String() = {"", "it", "fr", "de", "en", "es", "nl"}
 
         Public DSN As String = ""
         Public NumberOfCompany As Integer
@@ -29,7 +28,7 @@ Namespace GData
         End Property
 
         Friend Shared Function DatabasePath() As String
-            Return Path.Combine(If(GHome.Folder, ""), "Database", "GUIDta.db")
+            Return GHome.PathOf("Database", "GUIDta.db")
         End Function
 
         Friend Shared Sub SetError(ByVal text As String, ByVal method As String, Optional ByVal info As String = "")
@@ -50,7 +49,7 @@ Namespace GData
             Dim currency As DataTable = GDatabase.GetTable("SELECT Code, Symbol, Decimals FROM Currency WHERE IsMain=1")
             If currency.Rows.Count > 0 Then MainCurrency.Load(currency.Rows(0))
 
-            Return MMessage.Init(Path.Combine(If(GHome.Folder, ""), "Message", "GMGData.txt"))
+            Return MMessage.Init(GHome.PathOf("Message", "GMGData.txt"))
         End Function
 
         ' Fills the company row into the object. The key may belong to that object, so it is read first.
@@ -125,16 +124,10 @@ Namespace GData
             Return result.ToArray()
         End Function
 
-        ' Reads a language given by its number, ISO code (2 or 3 letters, "fr-FR" too) or enum name.
+        ' Reads a language given by its two-letter ISO code (the INI's Language, e.g. "EN").
         Public Function GetLanguageFromString(ByVal text As String) As GDeclaration.EListLanguage
-            Dim t As String = If(text, "").Trim().ToLowerInvariant()
-            If IsNumeric(t) Then Return CType(CInt(t), GDeclaration.EListLanguage)
-            For i As Integer = 1 To LanguageCodes2.Length - 1
-                Dim name As String = CType(i, GDeclaration.EListLanguage).ToString().ToLowerInvariant()
-                If t = LanguageCodes2(i) OrElse t = LanguageCodes3(i) OrElse t.StartsWith(LanguageCodes2(i) & "-") OrElse t = name OrElse "el" & t = name Then
-                    Return CType(i, GDeclaration.EListLanguage)
-                End If
-            Next
+            Dim i As Integer = Array.IndexOf(LanguageCodes, If(text, "").Trim().ToLowerInvariant())
+            If i > 0 Then Return CType(i, GDeclaration.EListLanguage)
             SetError("Unknown language '" & text & "'.", "GetLanguageFromString")
             Return Nothing
         End Function

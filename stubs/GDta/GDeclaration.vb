@@ -13,9 +13,7 @@ Namespace GDta.GDeclaration
 
     ' Message groups. MControlType is read in the application catalogue, the others in GMGDTA.
     Public Enum EDTAMessages
-        MPublishState = 1
         MPublishWarning = 2
-        MLogType = 3
         MControlType = 21
     End Enum
 

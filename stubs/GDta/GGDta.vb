@@ -21,17 +21,13 @@ Namespace GDta
             End Get
         End Property
 
-        Private Shared Function HomePath(ByVal ParamArray parts() As String) As String
-            Return Path.Combine(If(GHome.Folder, ""), Path.Combine(parts))
-        End Function
-
         ' Opens the database of the home folder (unless open) and loads the GMGDTA catalogue.
         Public Shared Function Init() As Boolean
-            Dim file As String = HomePath("Database", "GUIDta.db")
+            Dim file As String = GGData.DatabasePath()
             If GDatabase.FilePath = "" AndAlso Not GDatabase.Open(file) Then Return False
             DSN = GDatabase.FilePath
             BaseType = GBasic.GDeclaration.EDBDriverType.eSQLServer
-            Return MMessage.Init(HomePath("Message", "GMGDTA.mdb"))
+            Return MMessage.Init(GHome.PathOf("Message", "GMGDTA.mdb"))
         End Function
 
         ' Monitoring: dsn names the database file; empty means the home folder's one.
@@ -70,7 +66,7 @@ Namespace GDta
 
         ' The company's partners; all partners without a company.
         Public Shared Function GetPartners(Optional ByVal companyCode As GBString = Nothing) As List(Of GPartner)
-            If companyCode Is Nothing OrElse companyCode.Value = "" Then Return GPersistBase.LoadList(Of GPartner)("SELECT * FROM Partner ORDER BY CompanyCode, Code")
+            If companyCode Is Nothing Then Return GPersistBase.LoadList(Of GPartner)("SELECT * FROM Partner ORDER BY CompanyCode, Code")
             Return GPersistBase.LoadList(Of GPartner)("SELECT * FROM Partner WHERE CompanyCode=@p0 ORDER BY Code", companyCode.Value)
         End Function
 

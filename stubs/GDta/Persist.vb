@@ -6,10 +6,9 @@ Imports GData
 
 Namespace GDta.GDTAPersist
 
-    ' How much of the tree is read: Full (0) reads everything.
+    ' How much of the tree is read: Full (0, the only depth the callers ask for) reads everything.
     Public Enum PersistenceDepthEnum
         Full = 0
-        OrderOnly = 1
     End Enum
 
     Public Enum DeliveryModeEnum
@@ -52,7 +51,7 @@ Namespace GDta.GDTAPersist
             result.IsIntegrated = Not IsDBNull(row("IntegrationDate"))
             result.PartnerKey = New GCodeAndCompany(CStr(row("Partner_Code")), CStr(row("Partner_CompanyCode")))
             result.ContractKey = New GCodeAndCompany(CStr(row("Contract_Code")), CStr(row("Contract_CompanyCode")))
-            If depth = PersistenceDepthEnum.Full Then result.LoadTree()
+            result.LoadTree()
             Return result
         End Function
 
@@ -173,10 +172,6 @@ Namespace GDta.GDTAPersist
         Inherits AbstractAttribute
 
         Public Property Value As Byte()
-
-        Public Overrides Function ToString() As String
-            Return If(Value Is Nothing, "", "Image (" & Value.Length & " bytes)")
-        End Function
     End Class
 
     Public MustInherit Class AbstractIdentification

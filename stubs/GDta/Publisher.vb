@@ -35,8 +35,7 @@ Namespace GDta
         ' The web-sales platform's stand-in: a folder per partner contract under <home>\DTA\Platform
         ' holding the published catalogue.xml and contractor.xml.
         Friend Shared Function PlatformFolder(ByVal pc As GPartnerContract) As String
-            Return Path.Combine(Path.Combine(Path.Combine(Path.Combine(If(GHome.Folder, ""), "DTA"), "Platform"),
-                                             Trim(pc.Partner_CompanyCode.Value) & "-" & Trim(pc.Partner_Code.Value)),
+            Return GHome.PathOf("DTA", "Platform", Trim(pc.Partner_CompanyCode.Value) & "-" & Trim(pc.Partner_Code.Value),
                                 Trim(pc.Contract_CompanyCode.Value) & "-" & Trim(pc.Contract_Code.Value))
         End Function
 
@@ -67,12 +66,6 @@ Namespace GDta
 
         ' The shared publisher (GGDta.CreatePublisher).
         Public Shared DTAPublisher As GDTAPublisher
-
-        ' Languages the platform can show a catalogue in.
-        Private Shared ReadOnly DTALanguages As GData.GDeclaration.EListLanguage() = {
-            GData.GDeclaration.EListLanguage.ELEnglish, GData.GDeclaration.EListLanguage.ELFrench,
-            GData.GDeclaration.EListLanguage.ELGerman, GData.GDeclaration.EListLanguage.ELItalian,
-            GData.GDeclaration.EListLanguage.ELSpanish, GData.GDeclaration.EListLanguage.ELDutch}
 
         Private mReportPath As String
 
@@ -114,7 +107,7 @@ Namespace GDta
                 contract.Find(pc.Contract_CompanyCode, pc.Contract_Code)
                 Dim catalogue As New XElement("Catalogue", New XAttribute("Company", Trim(pc.Contract_CompanyCode.Value)), New XAttribute("Contract", contractCode),
                                               New XAttribute("Label", contract.Label.Value), New XAttribute("PublishType", CInt(pc.PublishType)),
-                                              New XAttribute("Version", If(Version, "")), New XAttribute("Published", Now.ToString("yyyy-MM-dd HH:mm:ss")),
+                                              New XAttribute("Version", If(Version, "")), New XAttribute("Published", Now),
                                               New XElement("Languages", languages.Select(Function(l) New XElement("Language", New XAttribute("Code", CInt(l)), New XAttribute("Name", l.ToString().Substring(2))))))
                 If tickets.Count = 0 AndAlso (warnings And WarnNoTicket) <> 0 Then Warn("Contract " & contractCode & " has no ticket.")
                 For Each ticket As GPublishedTicket In tickets
@@ -171,13 +164,14 @@ Namespace GDta
             OnError(warning)
         End Sub
 
+        ' A language code in use that the language enumeration does not name cannot be published.
         Public Function IsLanguageInDTAEnum(ByVal language As GData.GDeclaration.EListLanguage) As Boolean
-            Return Array.IndexOf(DTALanguages, language) >= 0
+            Return [Enum].IsDefined(GetType(GData.GDeclaration.EListLanguage), language)
         End Function
 
         ' The publication report of a partner.
         Public Function GetFilePath(ByVal partnerCode As String) As String
-            Return Path.Combine(Path.Combine(Path.Combine(If(GHome.Folder, ""), "log"), "DTA"), "Publish_" & Trim(partnerCode) & ".txt")
+            Return GHome.PathOf("Log", "DTA", "Publish_" & Trim(partnerCode) & ".txt")
         End Function
 
         Private Sub Write(ByVal text As String)

@@ -24,16 +24,6 @@ Namespace GUI
             Me.Bar.Text = ""
         End Sub
 
-        ' The text the bar shows.
-        Public Property Text As String
-            Get
-                Return Bar.Text
-            End Get
-            Set(ByVal value As String)
-                Bar.Text = value
-            End Set
-        End Property
-
     End Class
 
 End Namespace

@@ -20,11 +20,11 @@ Namespace GUI
             Name = "GReportViewer"
         End Sub
 
-        ' Writes the report to <home>\log\Reports\<report>.txt and opens it, or prints it (Windows);
+        ' Writes the report to <home>\Log\Reports\<report>.txt and opens it, or prints it (Windows);
         ' a failure is shown to the user.
         Public Sub Print(ByVal destination As DestinationEnum, ByVal printerSettings As Object)
             Try
-                Dim folder As String = Path.Combine(Path.Combine(If(GBasic.GHome.Folder, ""), "log"), "Reports")
+                Dim folder As String = GBasic.GHome.PathOf("Log", "Reports")
                 Directory.CreateDirectory(folder)
                 Dim fileName As String = Path.Combine(folder, Report.GetType().Name & ".txt")
                 Report.ExportToText(fileName)

@@ -1,6 +1,5 @@
 ' Stand-in for the GUI library's translator (not the real library): reads the GUI's own catalogue,
-' a plain text file "group;number;text" (Message\GMGUI.txt under the home folder).
-Imports System.IO
+' a plain text file "group;number;text" (Message\GMGUI.txt under the home folder) read by GBasic.GMMessage.
 
 Namespace GUI
 
@@ -12,29 +11,17 @@ Namespace GUI
         Friend Const GROUP_CAPTION As Integer = 3
         Friend Const GROUP_FORM As Integer = 4
 
-        Private Shared ReadOnly Texts As New Dictionary(Of String, String)
+        Private Shared ReadOnly Catalogue As New GBasic.GMMessage
 
         ' Reads the catalogue file; False (with the error set) when it cannot be read.
         Friend Shared Function Load(ByVal fileName As String) As Boolean
-            Try
-                Texts.Clear()
-                For Each line As String In File.ReadAllLines(fileName)
-                    Dim parts() As String = line.Split(New Char() {";"c}, 3)
-                    If parts.Length = 3 Then Texts(parts(0).Trim() & ";" & parts(1).Trim()) = parts(2)
-                Next
-                Return True
-            Catch ex As Exception
-                GBasic.GError.Current.InitWithString("GUI catalogue not readable: " & fileName, GBasic.GDeclaration.EErrorLevel.EError, "GTranslator", "Load", ex.Message)
-                Return False
-            End Try
+            Return Catalogue.Init(fileName)
         End Function
 
         ' The text of (group, number), or "group;number" when the catalogue lacks it.
         Friend Shared Function Text(ByVal group As Integer, ByVal number As Integer) As String
-            Dim key As String = group & ";" & number
-            Dim found As String = Nothing
-            If Texts.TryGetValue(key, found) Then Return found
-            Return key
+            Dim found As String = Catalogue.FindMessage(group, number)
+            Return If(found <> "", found, group & ";" & number)
         End Function
 
         Public Function GetGlobalMessage(ByVal message As GDeclaration.EGGUIDglobalMessages) As String

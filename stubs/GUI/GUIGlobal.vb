@@ -28,8 +28,7 @@ Namespace GUI
         ' Loads the GUI catalogue (Message\GMGUI.txt under the home folder).
         Public Function Init() As Boolean
             GBoxOwners.Watch()
-            Dim home As String = If(GBasic.GHome.Folder, "")
-            Return GTranslator.Load(Path.Combine(Path.Combine(home, "Message"), "GMGUI.txt"))
+            Return GTranslator.Load(GBasic.GHome.PathOf("Message", "GMGUI.txt"))
         End Function
 
         Friend Shared Function ApplicationTitle(ByVal application As GPLApplication.ApplicationEnum) As String

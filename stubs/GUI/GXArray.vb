@@ -4,9 +4,8 @@ Namespace GUI
 
     Public Class GXArray
 
-        ' Dimension numbers of Insert and Delete: rows, columns.
+        ' Dimension number of Insert and Delete: rows.
         Public Const IDIM_Y As Integer = 1
-        Public Const IDIM_X As Integer = 2
 
         ' One table row per array row, one Object column per array column (named C0, C1, ...).
         Private ReadOnly Table As New DataTable("GXArray")
@@ -48,40 +47,21 @@ Namespace GUI
             End Set
         End Property
 
-        ' Inserts an empty row (IDIM_Y) or column (IDIM_X) at the index; the following ones move up.
+        ' Inserts an empty row at the index (the callers only insert rows); the following ones move up.
         Public Sub Insert(ByVal dimension As Integer, ByVal index As Integer)
-            If dimension = IDIM_Y Then
-                ' Added at the end and shifted, so that a bound view keeps the array's order.
-                Table.Rows.Add(Table.NewRow())
-                For r As Integer = Table.Rows.Count - 1 To index - LowRow + 1 Step -1
-                    Table.Rows(r).ItemArray = Table.Rows(r - 1).ItemArray
-                Next
-                For c As Integer = 0 To Table.Columns.Count - 1
-                    Table.Rows(index - LowRow)(c) = DBNull.Value
-                Next
-            Else
-                Table.Columns.Add("C" & Table.Columns.Count, GetType(Object))
-                For Each dataRow As DataRow In Table.Rows
-                    For c As Integer = Table.Columns.Count - 1 To index - LowCol + 1 Step -1
-                        dataRow(c) = dataRow(c - 1)
-                    Next
-                    dataRow(index - LowCol) = DBNull.Value
-                Next
-            End If
+            ' Added at the end and shifted, so that a bound view keeps the array's order.
+            Table.Rows.Add(Table.NewRow())
+            For r As Integer = Table.Rows.Count - 1 To index - LowRow + 1 Step -1
+                Table.Rows(r).ItemArray = Table.Rows(r - 1).ItemArray
+            Next
+            For c As Integer = 0 To Table.Columns.Count - 1
+                Table.Rows(index - LowRow)(c) = DBNull.Value
+            Next
         End Sub
 
-        ' Removes the row (IDIM_Y) or column (IDIM_X) at the index; the following ones move down.
+        ' Removes the row at the index; the following ones move down.
         Public Sub Delete(ByVal dimension As Integer, ByVal index As Integer)
-            If dimension = IDIM_Y Then
-                Table.Rows.RemoveAt(index - LowRow)
-            Else
-                For Each dataRow As DataRow In Table.Rows
-                    For c As Integer = index - LowCol To Table.Columns.Count - 2
-                        dataRow(c) = dataRow(c + 1)
-                    Next
-                Next
-                Table.Columns.RemoveAt(Table.Columns.Count - 1)
-            End If
+            Table.Rows.RemoveAt(index - LowRow)
         End Sub
 
         ' The grid shows (and may edit) the array's cells, column i of the array in the grid's

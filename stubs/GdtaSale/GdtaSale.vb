@@ -39,7 +39,7 @@ Namespace GdtaSale
         Public Sub New(ByVal companyCode As GBString, ByVal allOrders As Boolean)
             mCompanyCode = Trim(companyCode.Value)
             mAllOrders = allOrders
-            mLog.Init(Path.Combine(Path.Combine(If(GHome.Folder, ""), "log"), "SaleGenerator_" & mCompanyCode & "_" & Now.ToString("yyyyMMdd_HHmmssfff") & ".log"))
+            mLog.Init(GHome.PathOf("Log", "SaleGenerator_" & mCompanyCode & "_" & Now.ToString("yyyyMMdd_HHmmssfff") & ".log"))
             mLog.Log("Sale generation, company " & mCompanyCode & If(allOrders, ", all orders", ""))
         End Sub
 
@@ -113,7 +113,7 @@ Namespace GdtaSale
                     End If
 
                     Dim amount As Double = CDbl(orders.Rows(i)("OrderAmount"))
-                    Dim stamp As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
+                    Dim stamp As Object = GDta.GPersistBase.ToSQL(Now)
                     Dim saleId, transactionId As Long
                     GDatabase.BeginTransaction()
                     Try
@@ -150,7 +150,7 @@ Namespace GdtaSale
             Dim id As Object = GDatabase.Scalar("SELECT CashStateId FROM CashState WHERE CompanyCode=@p0 AND CashDeskCode=@p1 AND date(AccountingDate)=date(@p2)", mCompanyCode, partner.CashDeskCode.Value, accDate)
             If id IsNot Nothing AndAlso Not IsDBNull(id) Then Return CLng(id)
             GDatabase.Execute("INSERT INTO CashState (CompanyCode, CashDeskCode, CashierCode, AccountingDate, OpenDate) VALUES (@p0, @p1, @p2, @p3, @p4)",
-                              mCompanyCode, partner.CashDeskCode.Value, partner.UserCode.Value, accDate & " 00:00:00", Now.ToString("yyyy-MM-dd HH:mm:ss"))
+                              mCompanyCode, partner.CashDeskCode.Value, partner.UserCode.Value, accDate & " 00:00:00", GDta.GPersistBase.ToSQL(Now))
             Return CLng(GDatabase.Scalar("SELECT last_insert_rowid()"))
         End Function
 

@@ -153,7 +153,7 @@ Module Server
                             New XElement(M + "ServiceName", Attr(data, "ServiceName")),
                             New XElement(M + "MajorVersion", Attr(data, "MajorVersion")),
                             New XElement(M + "MinorVersion", Attr(data, "MinorVersion")),
-                            New XElement(M + "SystemDate", Date.Now.ToString("yyyy-MM-ddTHH:mm:ss")))
+                            New XElement(M + "SystemDate", Date.Now))
     End Function
 
     ' Filters on the criteria's ExternalId (exact), Name (part of it) and Active, each when given.
