@@ -565,6 +565,8 @@ Public Class frmPartner
         InitGridB2B()
 
         If GCreate Then
+            ' Set now, so that the contract dialog's client id check compares this company.
+            partner.CompanyCode.Value = UI.Company.Code.Value
             lblCodeValue.Visible = False
             cmbPartnerType.SelectedIndex = 0
         Else

@@ -17,7 +17,7 @@ Public Class PartnersTests
     Public Sub New()
         Cleanup()
         GDatabase.Execute("INSERT INTO Partner (CompanyCode, Code, Label, CashDeskCode, CashDeskCompanyCode, UserCode, UserCompanyCode) VALUES " &
-                          "('01', 'PTA', 'Alpha shop', 'WEB', '01', 'USER1', '01'), ('01', 'PTB', 'Beta shop', 'WEB', '01', 'USER1', '01'), ('02', 'PTX', 'Other shop', 'WEB', '02', 'ADMIN', '02')")
+                          "('01', 'PTA', 'Alpha shop', 'WEB', '01', 'USER1', '01'), ('01', 'PTB', 'Beta shop', 'WEB', '01', 'USER1', '01'), ('02', 'PTX', 'Other shop', 'WEB2', '02', 'ADMIN', '02')")
         GDatabase.Execute("INSERT INTO Contract (CompanyCode, Code, Label, CashDeskModelCode, CashDeskModelCompanyCode) VALUES ('01', 'PTC1', 'Day', 'WEBM', '01'), ('01', 'PTC2', 'Week', 'WEBM', '01')")
         GDatabase.Execute("INSERT INTO PartnerContract (Partner_CompanyCode, Partner_Code, Contract_CompanyCode, Contract_Code, ClientID, Login, Password, LastPublishState) VALUES " &
                           "('01', 'PTA', '01', 'PTC1', 'PT-A1', 'la', 'secret1', 1), ('01', 'PTB', '01', 'PTC1', 'PT-B1', 'lb', 'secret2', 1), ('02', 'PTX', '02', 'PTC9', 'PT-SAME', 'same', 'secret77', 1)")
@@ -200,25 +200,24 @@ Public Class PartnersTests
         Assert.Equal("PTC2|PT-A2|la2-new|secret22|1", CStr(GDatabase.Scalar("SELECT GROUP_CONCAT(Contract_Code || '|' || ClientID || '|' || Login || '|' || Password || '|' || LastPublishState) FROM PartnerContract WHERE Partner_Code='PTA'")))
     End Sub
 
-    ' The contract dialog refuses a short password, a client id used by this partner or another one
-    ' of the company, and credentials used elsewhere; each with its message, and the dialog stays.
+    ' The contract dialog, from the partner's Add, refuses a short password, a client id used by this
+    ' partner or another one of the company (also for a partner not yet saved), and credentials used
+    ' elsewhere; each with its message, and the dialog stays.
     <Theory>
-    <InlineData("PT-NEW", "abc", "The password must have at least 6 characters.")>
-    <InlineData("pt-a1", "secret5", "This client ID is already used by another contract. [01-PTA-01-PTC1]")>
-    <InlineData("PT-B1", "secret5", "This client ID is already used by another contract. [01-PTB-01-PTC1]")>
-    <InlineData("PT-SAME", "secret77", "Invalid credentials [02-PTX-02-PTC9]")>
-    Public Sub ContractDialogRefuses(ByVal clientId As String, ByVal password As String, ByVal expected As String)
-        Dim partner As New GDta.GPartner
-        partner.Find(New GBasic.GBString("01"), New GBasic.GBString("PTA"))
-        Dim pc As New GDta.GPartnerContract
-        Dim dialog As New frmPartnerContract(pc, partner, partner.GetContracts())
-        forms.Add(dialog)
-        Dim result As DialogResult
+    <InlineData("PTA", "PT-NEW", "abc", "The password must have at least 6 characters.")>
+    <InlineData("PTA", "pt-a1", "secret5", "This client ID is already used by another contract. [01-PTA-01-PTC1]")>
+    <InlineData("", "PT-B1", "secret5", "This client ID is already used by another contract. [01-PTB-01-PTC1]")>
+    <InlineData("PTA", "PT-SAME", "secret77", "Invalid credentials [02-PTX-02-PTC9]")>
+    Public Sub ContractDialogRefuses(ByVal partnerCode As String, ByVal clientId As String, ByVal password As String, ByVal expected As String)
+        Dim form As frmPartner = If(partnerCode = "", Shown(New frmPartner(New GDta.GPartner)), OpenPartner(partnerCode))
+        form.TabControl1.SelectedIndex = 1
+        Dim before As String() = Codes(form.TDBGridContract)
         ' OK is clicked from the dialog's own loop (so that the timer answers the box); a dialog that
         ' stays open is closed as Abort a moment later.
-        Dim texts As List(Of String) = TestHome.AnswerDialogs(Sub() result = dialog.ShowDialog(),
+        Dim texts As List(Of String) = TestHome.AnswerDialogs(Sub() form.cmdAddContract.PerformClick(),
                                               Function(f)
-                                                  If f IsNot dialog Then Return DialogResult.OK
+                                                  Dim dialog As frmPartnerContract = TryCast(f, frmPartnerContract)
+                                                  If dialog Is Nothing Then Return DialogResult.OK
                                                   dialog.BeginInvoke(New Action(Sub()
                                                                                     FillContract(f, "PTC2", clientId, "same", password)
                                                                                     Dim later As New Timer With {.Interval = 300}
@@ -232,8 +231,24 @@ Public Class PartnersTests
                                               End Function)
 
         Assert.StartsWith(expected, texts(1))
-        Assert.Equal(DialogResult.Abort, result)
-        Assert.Equal("", pc.Contract_Code.Value)
+        Assert.Equal(before, Codes(form.TDBGridContract))
+    End Sub
+
+    ' J11 for company 02, whose configuration comes from 01: a B2B link to 01's customer CC001 is shown
+    ' with its on-credit flag and saved.
+    <Fact>
+    Public Sub B2BLinkToTheConfigSuppliersCustomer()
+        TestHome.LoginAs("02", "ADMIN", "admin02")
+        Dim partner As New GDta.GPartner
+        Assert.True(partner.Find(New GBasic.GBString("02"), New GBasic.GBString("PTX")))
+        Dim form As frmPartner = Shown(New frmPartner(partner))
+        form.TabControl1.SelectedIndex = 2
+        TestHome.AnswerDialogs(Sub() form.cmdAddB2B.PerformClick(), Function(f) FillB2B(f, "CC001", "S-X"))
+        Assert.Equal({"CC001", "Credit"}, {form.TDBGridB2B.Columns(0).CellText(0).Trim(), form.TDBGridB2B.Columns(3).CellText(0).Trim()})
+
+        form.cmdOK.PerformClick()
+
+        Assert.Equal("CC001|S-X", CStr(GDatabase.Scalar("SELECT ContractCustomer_Code || '|' || TicketSellerID FROM PartnerB2B WHERE Partner_Code='PTX'")))
     End Sub
 
     ' J10 (contract list): print entry "0" writes PartnerContracts.txt and opens it.

@@ -3,13 +3,18 @@ Imports GUIDta
 
 Public Class TestContractorTests
 
-    ' Tools > Test contractor as an administrator: the stand-in tool beside the program gets four
-    ' arguments per contract of every partner and writes them, one contract a line, to
-    ' GUIDTATestContractor.txt in the current folder. Quotes, spaces and backslashes reach it unchanged.
-    <Fact> Public Sub ToolGetsEveryContractsCredentials()
+    ' Tools > Test contractor: the stand-in tool beside the program gets four arguments per contract of
+    ' every partner of the administrator's company, or of every company in monitoring mode (where no
+    ' company is chosen), and writes them, one contract a line, to GUIDTATestContractor.txt in the
+    ' current folder. Quotes, spaces and backslashes reach it unchanged.
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub ToolGetsEveryContractsCredentials(ByVal monitoring As Boolean)
         TestHome.LoginAs("01", "ADMIN", "admin01")
-        Dim expected As String() = {"client ""7""" & vbTab & "lo\""g" & vbTab & "pa""ss\w d\" & vbTab & "01",
-                                    "C8" & vbTab & "" & vbTab & "x\y" & vbTab & "01"}
+        Dim lines As String() = {"client ""7""" & vbTab & "lo\""g" & vbTab & "pa""ss\w d\" & vbTab & "01",
+                                 "C8" & vbTab & "" & vbTab & "x\y" & vbTab & "02"}
+        Dim expected As String() = If(monitoring, lines, {lines(0)})
         Dim partners As New List(Of GDta.GPartner)
         Dim folder As String = Path.Combine(TestHome.Folder, "contractor")
         Directory.CreateDirectory(folder)
@@ -22,14 +27,14 @@ Public Class TestContractorTests
         If Not File.Exists(tool) OrElse Not File.ReadAllBytes(tool).SequenceEqual(File.ReadAllBytes(built)) Then File.Copy(built, tool, True)
         Dim main As New frmMain
         Try
-            For Each line As String In expected
+            For Each line As String In lines
                 Dim values As String() = line.Split(CChar(vbTab))
                 Dim partner As New GDta.GPartner
-                partner.CompanyCode.Value = "01"
+                partner.CompanyCode.Value = values(3)
                 partner.Code.Value = "TCT" & partners.Count
                 partners.Add(partner)
                 Dim pc As New GDta.GPartnerContract
-                pc.Partner_CompanyCode.Value = "01"
+                pc.Partner_CompanyCode.Value = values(3)
                 pc.Partner_Code.Value = partner.Code.Value
                 pc.Contract_CompanyCode.Value = values(3)
                 pc.Contract_Code.Value = "SEASN"
@@ -38,18 +43,28 @@ Public Class TestContractorTests
                 pc.Password.Value = values(2)
                 Assert.True(partner.AddNew() AndAlso pc.AddNew())
             Next
-            main.Show()
-            Assert.True(main.mnuTestContractor.Visible AndAlso main.mnuTestContractor.Enabled)
-            Environment.CurrentDirectory = folder
-            main.mnuTestContractor.PerformClick()
+            If File.Exists(outFile) Then File.Delete(outFile)
+            Dim run As Action = Sub()
+                                    main.Show()
+                                    Assert.True(main.mnuTestContractor.Visible AndAlso main.mnuTestContractor.Enabled)
+                                    Environment.CurrentDirectory = folder
+                                    main.mnuTestContractor.PerformClick()
+                                End Sub
+            If monitoring Then
+                GGlobal.UI.RunningMode = GGUIDTA.RunningModeEnum.Monitoring
+                TestHome.AsCompany(run)
+            Else
+                run()
+            End If
             Dim got As String() = {}
             For waited As Integer = 1 To 100
                 Threading.Thread.Sleep(200)
                 If File.Exists(outFile) Then got = File.ReadAllLines(outFile)
                 If expected.All(Function(line) got.Contains(line)) Then Exit For
             Next
-            Assert.Subset(New HashSet(Of String)(got), New HashSet(Of String)(expected))
+            Assert.Equal(expected, got.Where(Function(line) lines.Contains(line)))
         Finally
+            GGlobal.UI.RunningMode = GGUIDTA.RunningModeEnum.Configuration
             Environment.CurrentDirectory = before
             TestHome.AnswerDialogs(Sub() main.Close(), DialogResult.Yes)
             For Each partner As GDta.GPartner In partners

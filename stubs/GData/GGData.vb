@@ -96,8 +96,9 @@ Namespace GData
             Return result
         End Function
 
+        ' The customers the company can use: its own and its configuration supplier's.
         Public Function FindAllContractCustomer(ByVal companyCode As GBString, ByVal list As List(Of GContractCustomer)) As Boolean
-            For Each row As DataRow In GDatabase.GetTable("SELECT * FROM ContractCustomer WHERE CompanyCode=@p0 ORDER BY Code", Trim(companyCode.Value)).Rows
+            For Each row As DataRow In GDatabase.GetTable("SELECT * FROM ContractCustomer WHERE CompanyCode=@p0 OR CompanyCode=(SELECT ConfigCode FROM Company WHERE Code=@p0) ORDER BY Code", Trim(companyCode.Value)).Rows
                 Dim customer As New GContractCustomer
                 customer.Load(row)
                 list.Add(customer)

@@ -64,9 +64,9 @@ Namespace GDta
             Return list
         End Function
 
-        ' The company's partners; all partners without a company.
+        ' The company's partners; all partners without a company or with a blank code (none chosen).
         Public Shared Function GetPartners(Optional ByVal companyCode As GBString = Nothing) As List(Of GPartner)
-            If companyCode Is Nothing Then Return GPersistBase.LoadList(Of GPartner)("SELECT * FROM Partner ORDER BY CompanyCode, Code")
+            If companyCode Is Nothing OrElse Trim(companyCode.Value) = "" Then Return GPersistBase.LoadList(Of GPartner)("SELECT * FROM Partner ORDER BY CompanyCode, Code")
             Return GPersistBase.LoadList(Of GPartner)("SELECT * FROM Partner WHERE CompanyCode=@p0 ORDER BY Code", companyCode.Value)
         End Function
 
