@@ -52,9 +52,9 @@ Public Class PartnersTests
         Return form
     End Function
 
-    Private Function OpenPartner(ByVal code As String, Optional ByVal tab As Integer = 0) As frmPartner
+    Private Function OpenPartner(ByVal code As String, Optional ByVal tab As Integer = 0, Optional ByVal company As String = "01") As frmPartner
         Dim partner As New GDta.GPartner
-        Assert.True(partner.Find(New GBasic.GBString("01"), New GBasic.GBString(code)))
+        Assert.True(partner.Find(New GBasic.GBString(company), New GBasic.GBString(code)))
         Dim form As frmPartner = Shown(New frmPartner(partner))
         form.TabControl1.SelectedIndex = tab
         Return form
@@ -239,10 +239,7 @@ Public Class PartnersTests
     <Fact>
     Public Sub B2BLinkToTheConfigSuppliersCustomer()
         TestHome.LoginAs("02", "ADMIN", "admin02")
-        Dim partner As New GDta.GPartner
-        Assert.True(partner.Find(New GBasic.GBString("02"), New GBasic.GBString("PTX")))
-        Dim form As frmPartner = Shown(New frmPartner(partner))
-        form.TabControl1.SelectedIndex = 2
+        Dim form As frmPartner = OpenPartner("PTX", 2, "02")
         TestHome.AnswerDialogs(Sub() form.cmdAddB2B.PerformClick(), Function(f) FillB2B(f, "CC001", "S-X"))
         Assert.Equal({"CC001", "Credit"}, {form.TDBGridB2B.Columns(0).CellText(0).Trim(), form.TDBGridB2B.Columns(3).CellText(0).Trim()})
 
