@@ -16,7 +16,7 @@ Namespace ConfigurationService
         ''' request.
         ''' </summary>
         <System.Web.Services.Protocols.SoapHeaderAttribute("AuthenticationHeaderValue"),  _
-         System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://www.torvozo.com/dta/management/v7/configurationmsg/SetAssignedDestinationCatalogsOfSalesChannel", RequestElementName:="SetAssignedDestinationsOfOrganizationRequest", RequestNamespace:="http://www.torvozo.com/dta/management/v7/configurationmsg", ResponseNamespace:="http://www.torvozo.com/dta/management/v7/configurationmsg", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+         System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://www.torvozo.com/dta/management/v7/configurationmsg/SetAssignedDestinationsOfOrganization", RequestElementName:="SetAssignedDestinationsOfOrganizationRequest", RequestNamespace:="http://www.torvozo.com/dta/management/v7/configurationmsg", ResponseNamespace:="http://www.torvozo.com/dta/management/v7/configurationmsg", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function SetAssignedDestinationsOfOrganization(ByVal OrganizationId As String, <System.Xml.Serialization.XmlElementAttribute("DestinationId")> ByVal DestinationId() As String) As <System.Xml.Serialization.XmlElementAttribute("Result")> Boolean
             ' The string passed to Invoke must match this method's name, because the framework
             ' finds the request's attributes by that name. Renaming one without the other breaks
@@ -108,7 +108,7 @@ Namespace ConfigurationService
         ''' empty array produce the same request.
         ''' </summary>
         <System.Web.Services.Protocols.SoapHeaderAttribute("AuthenticationHeaderValue"),  _
-         System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://www.torvozo.com/dta/management/v7/configurationmsg/SetAssignedDestinationsOfOrganization", RequestElementName:="SetAssignedDestinationCatalogsOfSalesChannelRequest", RequestNamespace:="http://www.torvozo.com/dta/management/v7/configurationmsg", ResponseNamespace:="http://www.torvozo.com/dta/management/v7/configurationmsg", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+         System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://www.torvozo.com/dta/management/v7/configurationmsg/SetAssignedDestinationCatalogsOfSalesChannel", RequestElementName:="SetAssignedDestinationCatalogsOfSalesChannelRequest", RequestNamespace:="http://www.torvozo.com/dta/management/v7/configurationmsg", ResponseNamespace:="http://www.torvozo.com/dta/management/v7/configurationmsg", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
         Public Function SetAssignedDestinationCatalogsOfSalesChannel(ByVal SalesChannelId As String, <System.Xml.Serialization.XmlElementAttribute("DestinationCatalogId")> ByVal DestinationCatalogId() As String) As <System.Xml.Serialization.XmlElementAttribute("Result")> Boolean
             ' Argument order must match the signature: channel first, then catalogs.
             Dim results() As Object = Me.Invoke("SetAssignedDestinationCatalogsOfSalesChannel", New Object() {SalesChannelId, DestinationCatalogId})
