@@ -57,9 +57,9 @@ Public Class GGUIDTA
     If LRet Then
       LRet = GDta.GGDta.InitFromWebService(dsn)
       errObj = GBasicGBGlobal_definst.GB.Error
-      ' When DTA init left no error text, this records a generic message and keeps the other error
-      ' details.
-      If String.IsNullOrEmpty(errObj.message.Message) Then
+      ' When DTA init failed and left no error text, this records a generic message and keeps the
+      ' other error details.
+      If Not LRet AndAlso String.IsNullOrEmpty(errObj.message.Message) Then
         GBasicGBGlobal_definst.GB.Error.InitWithString("Init DTA failed", GBasic.GDeclaration.EErrorLevel.ELError, errObj.Class, errObj.Method, errObj.Info, errObj.System, errObj.ErrNumber, errObj.MoreDetails)
       End If
       errObj = Nothing
@@ -89,7 +89,7 @@ Public Class GGUIDTA
     MyGGCardSystem = New GGCardSystem.GCSGlobal()
 
     LRet = GGPLApplication_definst.Init()
-    LRet = GUIGUIGlobal_definst.GU.Init()
+    If LRet Then LRet = GUIGUIGlobal_definst.GU.Init()
 
     If RunInteractive Then
       ' The splash shows only in interactive mode. It is unloaded below even when a step failed.
