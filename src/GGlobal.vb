@@ -353,6 +353,7 @@ Module GGlobal
     ''' <param name="attachments">Chemin de fichier pour l'attachement</param>
     Private Function PublishAuto(ByVal Cat As String, ByRef filePath As String, ByRef attachments As String) As Boolean
         Dim Ret As Boolean = False
+        Dim AnyFailed As Boolean = False
 
         Dim CatalogList As New SortedDictionary(Of String, GDta.GPartnerContract)
 
@@ -428,8 +429,8 @@ Module GGlobal
 
                     GDta.GDTAPublisher.DTAPublisher.AddContractLine(currentCatalog)
                     GDta.GDTAPublisher.DTAPublisher.AddLine(GUIGUIGlobal_definst.GU.Translator.GetGlobalMessage(GUI.GDeclaration.EGGUIDglobalMessages.ECatalogNotFound))
-                    ' Ret is overwritten for each catalog, so the function returns the result
-                    ' of the last catalog published, or False if none was.
+                    ' Ret is overwritten for each catalog and any failure is kept in AnyFailed,
+                    ' so the function returns False if a catalog failed or none was published.
                     Ret = publisher.Publish(CurrentPartner.CashDeskCode.Value, currentCatalog)
                     GDta.GDTAPublisher.DTAPublisher.AddLineResult(Ret)
 
@@ -437,6 +438,7 @@ Module GGlobal
                         m_traceFile.Log("La publication a réussie", True, True)
                     Else
                         m_traceFile.Log("La publication a échouée", True, True)
+                        AnyFailed = True
                         GDta.GDTAPublisher.DTAPublisher.AddErrorLine(GBasicGBGlobal_definst.GB.Error)
                         m_traceFile.Log(GBasicGBGlobal_definst.GB.Error.message.Message, True, True)
                     End If
@@ -455,7 +457,9 @@ Module GGlobal
             attachments &= Att
         Next
 
-        Return Ret
+        m_traceFile.CloseLog()
+
+        Return Ret AndAlso Not AnyFailed
     End Function
 
 
@@ -481,6 +485,7 @@ Module GGlobal
         ' here. Login and password are not checked.
         If String.IsNullOrEmpty(MMailPar.MSMail_From) Then
             mLogFile.Log(MMessage.FindMessage(20, Elabel.ERRNoSender), True, True)
+            mLogFile.CloseLog()
             Return Nothing
         End If
 
@@ -496,6 +501,7 @@ Module GGlobal
         MMailPar.MSMail_Server = UI.Company.MailServerName.Value
         If String.IsNullOrEmpty(MMailPar.MSMail_Server) Then
             mLogFile.Log(MMessage.FindMessage(20, Elabel.ERRNoServer), True, True)
+            mLogFile.CloseLog()
             Return Nothing
         End If
 
@@ -506,10 +512,13 @@ Module GGlobal
 
         If String.IsNullOrEmpty(MMailPar.MSMail_ToList) Then
             mLogFile.Log(MMessage.FindMessage(20, Elabel.ERRNoReceiver), True, True)
+            mLogFile.CloseLog()
             Return Nothing
         End If
 
         MMailPar.MSMail_User = UI.Company.MailServerLogin.Value
+
+        mLogFile.CloseLog()
 
         Return MMailPar
     End Function

@@ -6,7 +6,7 @@ Imports GUIDta
 ' Catalogue publication: from the partner form (J9, J10) as company 01's administrator on partner
 ' PB9 (cash desk WEB) linked to PBA (ticket D1A: publishes), PBB (unknown ticket NOPE: fails) and
 ' PBC (favourite domain South Valley, not company 01's); automatic (J4) on company P4, partner PP
-' linked to C4A, with its OK and KO mail subscribers.
+' linked to C4A and to C3F (unknown ticket NOPE: fails), with its OK and KO mail subscribers.
 Public Class PublishTests
     Implements IDisposable
 
@@ -29,12 +29,12 @@ Public Class PublishTests
         GDatabase.Execute("INSERT INTO PartnerContract (Partner_CompanyCode, Partner_Code, Contract_CompanyCode, Contract_Code, ClientID, Login, Password, LastPublishState, FavouriteDomain) VALUES " &
                           "('01', 'PB9', '01', 'PBA', 'CA', 'la', 'secret1', 1, 0), ('01', 'PB9', '01', 'PBB', 'CB', 'lb', 'secret2', 1, 0), ('01', 'PB9', '01', 'PBC', 'CC', 'lc', 'secret3', 1, 102)")
         GDatabase.Execute("INSERT INTO PublishedTicket (InternalRef, Partner_CompanyCode, Partner_Code, Contract_CompanyCode, Contract_Code, ProductID, ConsumerCategoryID, PriceCategoryID, TicketCompanyCode, TicketCode, TicketMinUnit, PriceGroupCode) VALUES " &
-                          "('PB-1', '01', 'PB9', '01', 'PBA', '701', '1', '1', '01', 'D1A', 1, 'HS'), ('PB-2', '01', 'PB9', '01', 'PBB', '702', '1', '1', '01', 'NOPE', 1, 'HS'), ('PB-4', 'P4', 'PP', 'P4', 'C4A', '704', '1', '1', '01', 'D1C', 1, 'HS')")
+                          "('PB-1', '01', 'PB9', '01', 'PBA', '701', '1', '1', '01', 'D1A', 1, 'HS'), ('PB-2', '01', 'PB9', '01', 'PBB', '702', '1', '1', '01', 'NOPE', 1, 'HS'), ('PB-4', 'P4', 'PP', 'P4', 'C4A', '704', '1', '1', '01', 'D1C', 1, 'HS'), ('PB-5', 'P4', 'PP', 'P4', 'C3F', '705', '1', '1', '01', 'NOPE', 1, 'HS')")
         GDatabase.Execute("INSERT INTO Company (Code, Name, Mail, MailServerName) VALUES ('P4', 'Publish test', 'p4@pub.test', '127.0.0.1')")
         GDatabase.Execute("INSERT INTO Cashier (CompanyCode, Code, Mail, DTAMailAlertOK, DTAMailAlertKO) VALUES ('P4', 'OKC', 'ok@p4.test', 1, 0), ('P4', 'KOC', 'ko@p4.test', 0, 1)")
         GDatabase.Execute("INSERT INTO Partner (CompanyCode, Code, Label, CashDeskCode) VALUES ('P4', 'PP', 'Auto shop', 'W4')")
-        GDatabase.Execute("INSERT INTO Contract (CompanyCode, Code, Label) VALUES ('P4', 'C4A', 'Auto day')")
-        GDatabase.Execute("INSERT INTO PartnerContract (Partner_CompanyCode, Partner_Code, Contract_CompanyCode, Contract_Code, ClientID, Login, Password) VALUES ('P4', 'PP', 'P4', 'C4A', 'C4', 'l4', 'secret4')")
+        GDatabase.Execute("INSERT INTO Contract (CompanyCode, Code, Label) VALUES ('P4', 'C4A', 'Auto day'), ('P4', 'C3F', 'Auto fail')")
+        GDatabase.Execute("INSERT INTO PartnerContract (Partner_CompanyCode, Partner_Code, Contract_CompanyCode, Contract_Code, ClientID, Login, Password) VALUES ('P4', 'PP', 'P4', 'C4A', 'C4', 'l4', 'secret4'), ('P4', 'PP', 'P4', 'C3F', 'C3', 'l3', 'secret3')")
         GDatabase.Execute("INSERT INTO ACContractor (CompanyCode, ContractorId) VALUES ('P4X', '555')")
         If Directory.Exists(Platform) Then Directory.Delete(Platform, True)
         For Each file As String In {Opened, Report("PB9"), Report("PP")}
@@ -165,12 +165,14 @@ Public Class PublishTests
     End Function
 
     ' The mail needs a sender, a server and recipients: a missing one writes its message to the run's
-    ' log and nothing is sent. Nothing to publish logs "Aucun catalogue" and reports to the KO list.
+    ' log and nothing is sent. Nothing to publish logs "Aucun catalogue" and reports to the KO list, as
+    ' does a failed catalogue published before one that succeeds.
     <Theory>
     <InlineData("UPDATE Company SET Mail='' WHERE Code='P4'", "P4 pubcat=C4A", "No sender address: no mail sent.", Nothing)>
     <InlineData("UPDATE Company SET MailServerName='' WHERE Code='P4'", "P4 pubcat=C4A", "No mail server: no mail sent.", Nothing)>
     <InlineData("UPDATE Cashier SET DTAMailAlertOK=0 WHERE CompanyCode='P4'", "P4 pubcat=C4A", "No recipient: no mail sent.", Nothing)>
     <InlineData("", "P4 pubcat=NONE", "Aucun catalogue n'est a publier", "ko@p4.test")>
+    <InlineData("", "P4 pubcat=C3F;C4A", "La publication a réussie", "ko@p4.test")>
     Public Sub MailRules(ByVal change As String, ByVal commandLine As String, ByVal lastLine As String, ByVal recipient As String)
         If change <> "" Then GDatabase.Execute(change)
         Dim mail As String
