@@ -142,10 +142,16 @@ Public Class frmAuditLog
     End Function
 
     Private Sub RefreshList()
-        ' Any error from the refresh or the move is ignored, and the sub always returns normally.
+        ' A failed refresh is reported to the user. Any error from the move is ignored, and the
+        ' sub always returns normally.
         On Error Resume Next
 
+        Err.Clear()
         MyList.Refresh()
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Exclamation, Text)
+            Exit Sub
+        End If
 
         ' With a single visible row the grid goes to the first row. Otherwise it goes back to the
         ' bookmark saved in CurRow.
