@@ -108,6 +108,7 @@ Public Class frmCheck370
         If Not LoadAllControledTicket(TicketsColl) Then
             ' Sortie du formulaire si problème de connexion
             Me.Close()
+            Return
         End If
 
         'test de connexion
