@@ -111,9 +111,9 @@ Friend Class frmContractList
         If Contract.Code.Value <> ("") Then
             MyList.Refresh()
             TL.MoveFirst()
-            ' Only rows up to the visible row count are searched. If the code is not found there,
+            ' Every row of the list is searched. If the code is not found,
             ' CurRow keeps its previous bookmark.
-            Do While TL.Row <= TL.VisibleRows
+            Do While TL.Row < MyList.RowCount
                 If Trim(TL.Columns(CCODE).CellText(TL.Bookmark)) = Contract.Code.Value Then
                     CurRow = TL.Bookmark
                     Exit Do
