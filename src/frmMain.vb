@@ -218,6 +218,7 @@ End Enum
 		Dim config As New frmConfig
 
 		config.ShowDialog()
+		config.Dispose()
 	End Sub
 
 
@@ -229,11 +230,13 @@ End Enum
     Public Sub mnuPartner_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPartner.Click
         Dim partner As New frmPartnerList
         partner.ShowDialog()
+        partner.Dispose()
     End Sub
 
     Private Sub mnuWebContract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuContract.Click
         Dim contract As New frmContractList
         contract.ShowDialog()
+        contract.Dispose()
     End Sub
 
     Public Sub mnuHelpSummary_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHelpSummary.Click
@@ -247,21 +250,25 @@ End Enum
     Private Sub mnuOrderFollowUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOrderFollowUp.Click
         Dim orderFollowUp As New frmOrderFollowUp
         orderFollowUp.ShowDialog()
+        orderFollowUp.Dispose()
     End Sub
 
     Private Sub mnuSaleFollowUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaleFollowUp.Click
         Dim saleFollowUp As New frmSaleFollowUp
         saleFollowUp.ShowDialog()
+        saleFollowUp.Dispose()
     End Sub
 
     Private Sub mnuAuditLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAuditLog.Click
         Dim auditLog As New frmAuditLog
         auditLog.ShowDialog()
+        auditLog.Dispose()
     End Sub
 
     Private Sub mnuCheckParam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCheckParam.Click
         Dim frmCheck As New frmCheck370
         frmCheck.ShowDialog()
+        frmCheck.Dispose()
     End Sub
 
     Private Sub mnuTestContractor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTestContractor.Click
@@ -288,6 +295,7 @@ End Enum
         Next
         proc.StartInfo.Arguments = argument
         Call proc.Start()
+        proc.Dispose()
     End Sub
 
     ''' <summary>
