@@ -321,10 +321,10 @@ Public Class frmPartner
         XB2B.Redim(0, colPartnerB2B.Count - 1, 0, CB2B_NBCOL - 1)
         nbB2B = 0
         For Each pb2b As GPartnerB2B In colPartnerB2B
-            ' Links whose customer is not in B2Bs are skipped. FillRowB2B would otherwise fail on
-            ' the dictionary lookup. The array keeps room for every link, but only the first nbB2B
-            ' rows are filled, and only those are used on save.
-            If Me.B2Bs.ContainsKey(pb2b.ContractCustomer_Code.Value) Then
+            ' When B2Bs is loaded, links whose customer is not in it are skipped. FillRowB2B would
+            ' otherwise fail on the dictionary lookup. The array keeps room for every link, but
+            ' only the first nbB2B rows are filled, and only those are used on save.
+            If Me.B2Bs Is Nothing OrElse Me.B2Bs.ContainsKey(pb2b.ContractCustomer_Code.Value) Then
                 FillRowB2B(nbB2B, pb2b)
                 nbB2B += 1
             End If
@@ -339,7 +339,7 @@ Public Class frmPartner
         XB2B.Value(row, CB2B_SELLER) = pB2B.TicketSellerID.Value
         ' Throws KeyNotFoundException for a code absent from B2Bs. LoadGridB2B filters for that,
         ' but rows added or edited through frmPartnerB2B are not checked here.
-        XB2B.Value(row, CB2B_ONCREDIT) = B2Bs(pB2B.ContractCustomer_Code.Value).TermPaymentForInternet.Value
+        If B2Bs IsNot Nothing Then XB2B.Value(row, CB2B_ONCREDIT) = B2Bs(pB2B.ContractCustomer_Code.Value).TermPaymentForInternet.Value
     End Sub
 
     Private Sub FillRowContract(ByVal row As Integer, ByVal pc As GPartnerContract)
@@ -1303,7 +1303,11 @@ fin:
                     ' call.
                     Application.DoEvents()
                     Me.Cursor = Cursors.WaitCursor
-                    pc.GetTicketCatalogue(catalogue, contractor)
+                    If Not pc.GetTicketCatalogue(catalogue, contractor) Then
+                        Me.Cursor = Cursors.Default
+                        GUI.GErrorMessage.Display(GBasicGBGlobal_definst.GB.Error, True, "", "", Nothing)
+                        Exit Sub
+                    End If
                     Me.Cursor = Cursors.Default
 
 
@@ -1367,6 +1371,7 @@ fin:
                 If saleChannels Is Nothing OrElse saleChannels.Length = 0 Then
                     Me.Cursor = Cursors.Default
                     MessageBox.Show(GetMessage(EfrmPartner.errNoSaleChannelFoundForThisContractor), Me.cmdUpdatePointOfSale.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    log.CloseLog()
                     Exit Sub
                 End If
 
@@ -1397,6 +1402,7 @@ fin:
                         Dim pos_map_item As New ConfigurationService.PosMapItem
                         pos_map_item.ContractorId = contractor.Id
                         If companyUseOCC Then
+                            pos_map_item.CashDeskId = GetCashDeskNumber().ToString()
                             If GetCashDeskData(pos_map_item.CashDeskId, externalId, privateKey) Then
                                 pos_map_item.ExternalId = externalId
                                 pos_map_item.PrivateKey = privateKey
@@ -1471,6 +1477,8 @@ fin:
             Me.Cursor = Cursors.Default
             ' Shown even if some saves failed. Those failures are listed in ErrorPOS.txt.
             MessageBox.Show(GetMessage(EfrmPartner.msgUpdatePosSuccess) & " " & nbPosUpdate, Me.cmdUpdatePointOfSale.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            log.CloseLog()
+        Else
             log.CloseLog()
         End If
     End Sub
@@ -1649,7 +1657,7 @@ fin:
         Dim pb2bs As New SortedList(Of String, GDta.GPartnerB2B)
         Dim pb2b As GDta.GPartnerB2B
 
-        Dim rowCount As Integer = Me.TDBGridB2B.RowCount
+        Dim rowCount As Integer = nbB2B
         For l As Integer = 0 To rowCount - 1
             pb2b = New GDta.GPartnerB2B
             LoadB2BFromGrid(l, pb2b)
@@ -1666,7 +1674,7 @@ fin:
         Next
         'redim
         XB2B = New GUI.GXArray
-        XB2B.Redim(0, rowCount - 1, 0, CB2B_NBCOL)
+        XB2B.Redim(0, rowCount - 1, 0, CB2B_NBCOL - 1)
 
         Dim b As Integer
         If ascending Then
@@ -1680,7 +1688,7 @@ fin:
             XB2B.Value(b, CB2B_CCLABEL) = pb2bs(k).ContractCustomer_Code.Value
             XB2B.Value(b, CB2B_SELLER) = pb2bs(k).TicketSellerID.Value
             ' The on-credit value is looked up again in B2Bs, not copied from the old row.
-            XB2B.Value(b, CB2B_ONCREDIT) = B2Bs(pb2bs(k).ContractCustomer_Code.Value).TermPaymentForInternet.Value
+            If B2Bs IsNot Nothing Then XB2B.Value(b, CB2B_ONCREDIT) = B2Bs(pb2bs(k).ContractCustomer_Code.Value).TermPaymentForInternet.Value
 
             If ascending Then
                 b += 1

@@ -69,25 +69,29 @@ Public Class OccTests
     End Function
 
     ' Test connection, then Update points of sale: the channel without a point of sale gets a new
-    ' one for the contractor, the existing one gets the OCC workstation and private key of cash desk
-    ' C01. Then Send public keys: the 2 demo keys and 53 of the test's own go as 50 and 5.
+    ' one for the contractor with cash desk 63 (the number a partner without one gets) and its OCC
+    ' workstation and private key, the existing one those of cash desk C01. Then Send public keys: the
+    ' 2 demo keys and 53 of the test's own go as 50 and 5.
     <Fact> Public Sub OccTabTestsUpdatesAndSendsKeys()
         Start("01", ServicePath, "occ-secret1")
         Dim errorPos As String = Path.Combine(TestHome.Folder, "Log", "DTA", "ErrorPOS.txt")
         For i As Integer = 1 To 53
             GData.GDatabase.Execute("INSERT INTO OccKey (RegionId, WorkstationId, KeyType, PKey) VALUES (12, @p0, 1, @p1)", 9000 + i, "PUB-T" & i)
         Next
+        GData.GDatabase.Execute("INSERT INTO OccCashDesk (CompanyCode, CashDeskCode, WorkstationId) VALUES ('01', '63', 5)")
         Try
             Assert.Contains("Connection succeeded.", Click(form.cmdConnectionTest))
             Assert.Contains("Points of sale updated: 2", Click(form.cmdUpdatePointOfSale))
             Assert.Contains("Public keys sent: 55", Click(form.cmdSavePublicKeyList))
         Finally
             GData.GDatabase.Execute("DELETE FROM OccKey WHERE WorkstationId > 9000")
+            GData.GDatabase.Execute("DELETE FROM OccCashDesk WHERE CashDeskCode='63'")
         End Try
         Assert.Equal("", File.ReadAllText(errorPos))
         Dim data As XElement = XElement.Load(dataFile)
         Dim created As XElement = data.Elements("PointOfSale").Single(Function(p) p.@SalesChannelId = "SC-110")
-        Assert.Equal("C-100", created.<ContractorPosMap>.Single().@ContractorId)
+        Dim map As XElement = created.<ContractorPosMap>.Single()
+        Assert.Equal({"C-100", "63", "12-5", "PRIV-12-5-77d1e2"}, {map.@ContractorId, map.@CashDeskId, map.@ExternalId, map.@PrivateKey})
         Dim updated As XElement = data.Elements("PointOfSale").Single(Function(p) p.@Id = "POS-1").<ContractorPosMap>.Single()
         Assert.Equal({"C01", "12-6", "PRIV-12-6-c2a580"}, {updated.@CashDeskId, updated.@ExternalId, updated.@PrivateKey})
         Assert.Equal(55, data.<PublicKey>.Count())

@@ -262,14 +262,18 @@ Public Class PartnersTests
         Assert.EndsWith("PartnerContracts.txt", IO.File.ReadAllLines(Opened).Single())
     End Sub
 
-    ' J11: a B2B link is added, the header sorts and reverses, print writes b2b.txt, a link is
-    ' removed, and the rest is saved with the partner.
+    ' J11: a B2B link is added, the header sorts and reverses (the link to an unknown customer is not
+    ' shown, and the columns stay), print writes b2b.txt, a link is removed, and the rest is saved
+    ' with the partner.
     <Fact>
     Public Sub B2BLinksSortPrintAndSave()
+        GDatabase.Execute("INSERT INTO PartnerB2B (Partner_CompanyCode, Partner_Code, ContracCustomer_CompanyCode, ContractCustomer_Code, TicketSellerID) VALUES ('01', 'PTA', '01', 'CC999', 'S-Z')")
         Dim form As frmPartner = OpenPartner("PTA", 2)
+        Dim columns As Integer = form.TDBGridB2B.Columns.Count
         TestHome.AnswerDialogs(Sub() form.cmdAddB2B.PerformClick(), Function(f) FillB2B(f, "CC002", "S-B"))
         TestHome.Invoke(form, "TDBGridB2B_HeadClick", form.TDBGridB2B, New ColEventArgs(2))
         Assert.Equal({"CC001", "CC002"}, Codes(form.TDBGridB2B))
+        Assert.Equal(columns, form.TDBGridB2B.Columns.Count)
         TestHome.Invoke(form, "TDBGridB2B_HeadClick", form.TDBGridB2B, New ColEventArgs(2))
         Assert.Equal({"CC002", "CC001"}, Codes(form.TDBGridB2B))
 
