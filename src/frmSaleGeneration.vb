@@ -129,6 +129,7 @@ Inherits System.Windows.Forms.Form
     Private Sub saleGenerator_ProgressEvent(ByVal tot As Integer, ByVal val As Integer) Handles saleGenerator.ProgressEvent
         ' A zero value starts a run: it sets the bar maximum to tot and takes the first step.
         If val = 0 Then
+            pgrBrSale.Value = 0
             pgrBrSale.Maximum = tot
             pgrBrSale.Step = 1
             pgrBrSale.PerformStep()
