@@ -95,9 +95,9 @@ Friend Class frmPartnerList
         If PartnerTmp.Code.Value <> "" Then
             MyList.Refresh()
             TL.MoveFirst()
-            ' Walks the visible rows to find the new partner's bookmark and stores it in CurRow,
-            ' so RefreshList can reselect it.
-            While TL.Row <= TL.VisibleRows
+            ' Walks every row of the list to find the new partner's bookmark and stores it in
+            ' CurRow, so RefreshList can reselect it.
+            While TL.Row < MyList.RowCount
                 If Trim(TL.Columns(CCODE).CellText(TL.Bookmark)) = PartnerTmp.Code.Value Then
                     CurRow = TL.Bookmark
                     Exit While
