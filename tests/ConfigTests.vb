@@ -3,8 +3,8 @@ Imports System.IO
 Imports GData
 Imports GUIDta
 
-' The configuration dialog (J5, with its web cash desk dialog and HS2 settings) and the 370 parameter
-' check (J17) on a company of its own, C7: its configuration supplier is 01 (payment types); the
+' The configuration dialog (with its web cash desk dialog and HS2 settings) and the 370 parameter
+' check on a company of its own, C7: its configuration supplier is 01 (payment types); the
 ' access control knows it as contractor 107 (domain Seven Peaks, web cash desk 7001 / TS7 / POS7,
 ' online) and knows HS2 system hs2.c7:7007; its partner P7 (cash desk WEB) has contract K7.
 Public Class ConfigTests
@@ -119,7 +119,7 @@ Public Class ConfigTests
         If v(7) <> "" Then desk.txtCashDesk.Text = v(7).Trim("-"c)
     End Sub
 
-    ' J5 (a user without administration): the dialog saves the sale and payment settings, warnings,
+    ' As a user without administration, the dialog saves the sale and payment settings, warnings,
     ' languages, the picture (INI and main window) and the 370 type with a new web cash desk, telling
     ' that published catalogues must be published again; reopened it shows them; Cancel keeps them.
     <Fact> Public Sub ConfigDialogSavesAndReopens()
@@ -208,7 +208,7 @@ Public Class ConfigTests
         form.Close()
     End Sub
 
-    ' J5, HS2: Load (InitHS2Conf) asks the HS2 system at the typed host and port for its issuer,
+    ' HS2: Load (InitHS2Conf) asks the HS2 system at the typed host and port for its issuer,
     ' receiver and day change; an unknown one gives the "not complete" warning and changes nothing.
     <Theory>
     <InlineData("hs2.c7", "7007", "05:30", "")>
@@ -307,7 +307,7 @@ Public Class ConfigTests
         Return rows
     End Function
 
-    ' J17: with the 370 type in Configuration mode, Tools > Check parameters analyses every controlled
+    ' With the 370 type in Configuration mode, Tools > Check parameters analyses every controlled
     ' published ticket of the company's partner contracts: one row per ticket with a problem, the
     ' count in the status bar; without connection to the access control, its one row.
     <Fact> Public Sub CheckListsTicketsWithProblems()

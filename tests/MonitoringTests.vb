@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports GData
 Imports GUIDta
 
-' Monitoring start (J2), order follow-up (J15) and audit log (J16) on a company of its own, M6 (admin
+' Monitoring start, order follow-up and audit log on a company of its own, M6 (admin
 ' ADMIN/m6admin): partner MP6 with contract MC6 and partner MQ6 with contract MC7; orders A (MP6/MC6,
 ' integrated, kiosk, a booking without identification that became a sale), B (MP6/MC6, web, a failed
 ' item) and C (MQ6/MC7, a cancellation); audit rows stamped 2099 whose state starts with "m6 ".
@@ -86,7 +86,7 @@ Public Class MonitoringTests
         form.tdbgOrder.Bookmark = Enumerable.Range(0, form.tdbgOrder.Rows.Count).First(Function(i) CStr(form.tdbgOrder.Columns(4).CellValue(i)) = "M6-ORD-" & id)
     End Sub
 
-    ' J2: "monitoring" starts on the admin password, asked again after a wrong one; the right one opens
+    ' "monitoring" starts on the admin password, asked again after a wrong one; the right one opens
     ' the main window with the monitoring buttons, Cancel ends the program.
     <Theory>
     <InlineData("wrong1|admin01", True)>
@@ -125,7 +125,7 @@ Public Class MonitoringTests
         Assert.Equal(If(mainShown, "True True True False", Nothing), buttons)
     End Sub
 
-    ' J15: Filter lists the company's orders by order date with the total in the footer; Reset empties it.
+    ' Filter lists the company's orders by order date with the total in the footer; Reset empties it.
     <Fact> Public Sub FollowUpListsOrdersWithTotal()
         Dim form As frmOrderFollowUp = FollowUp()
         form.cmdFilter.PerformClick()
@@ -264,7 +264,7 @@ Public Class MonitoringTests
         form.Close()
     End Sub
 
-    ' J16: the audit log's TOP n query with the company and system filters, the filter bar's text and
+    ' The audit log's TOP n query with the company and system filters, the filter bar's text and
     ' the log type and service dropdowns (the State filter "m6*" keeps this test's rows).
     <Theory>
     <InlineData("*", False, 20, 0, 0, "order received,sale failed,other company")>

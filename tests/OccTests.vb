@@ -4,7 +4,7 @@ Imports System.Net.Sockets
 Imports System.Xml.Linq
 Imports GUIDta
 
-' The partner form's OCC tab (J12) against the configuration service stand-in (stubs/OccServer), which
+' The partner form's OCC tab against the configuration service stand-in (stubs/OccServer), which
 ' each test starts on a free loopback port with its own data file.
 Public Class OccTests
     Implements IDisposable

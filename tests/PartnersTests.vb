@@ -3,7 +3,7 @@ Imports C1.Win.C1TrueDBGrid
 Imports GData
 Imports GUIDta
 
-' Partners, contracts and their links (J6, J7, J8, J10 contract list, J11, J13) as company 01's
+' Partners, contracts and their links (and the print of a partner's contracts) as company 01's
 ' administrator, on the test's own rows: partners PTA (contract PTC1 as PT-A1, B2B link CC001) and
 ' PTB (PTC1 as PT-B1) of company 01, PTX of company 02 (PT-SAME / same / secret77), contracts PTC1
 ' and PTC2.
@@ -78,7 +78,7 @@ Public Class PartnersTests
         Return CInt(GDatabase.Scalar(sql, args))
     End Function
 
-    ' J6: the list sorts on a header click and reverses on the next; the clicked partner alone is
+    ' The list sorts on a header click and reverses on the next; the clicked partner alone is
     ' deleted after Yes, with its contract and B2B links.
     <Fact>
     Public Sub PartnerListSortsAndDeletes()
@@ -114,7 +114,7 @@ Public Class PartnersTests
         Assert.Equal(1, Count("SELECT COUNT(*) FROM " & If(kind = "partner", "Partner", "Contract") & " WHERE Code=@p0", code))
     End Sub
 
-    ' J7: a new partner's OK waits for the required fields; the save commits and reopening shows it;
+    ' A new partner's OK waits for the required fields; the save commits and reopening shows it;
     ' closing with a change asks first (No keeps the form).
     <Fact>
     Public Sub NewPartnerIsSavedAndReopened()
@@ -140,7 +140,7 @@ Public Class PartnersTests
         Assert.True(form.Visible)
     End Sub
 
-    ' J7: without the SIEIUpdate right the form cannot be saved.
+    ' Without the SIEIUpdate right the form cannot be saved.
     <Fact>
     Public Sub PartnerOkNeedsTheUpdateRight()
         GDatabase.Execute("INSERT INTO Cashier (CompanyCode, Code, Name, Password) VALUES ('01', 'PTRO', 'Reader', 'ro-pass1')")
@@ -151,7 +151,7 @@ Public Class PartnersTests
         Assert.False(form.cmdOK.Enabled)
     End Sub
 
-    ' J7: a save whose last step fails leaves nothing of the earlier steps (one transaction).
+    ' A save whose last step fails leaves nothing of the earlier steps (one transaction).
     <Fact>
     Public Sub FailedSaveRollsBack()
         Dim form As frmPartner = OpenPartner("PTA", 2)
@@ -185,7 +185,7 @@ Public Class PartnersTests
         Return DialogResult.None
     End Function
 
-    ' J8: a contract link is added, edited and another removed on tab 2, then saved with the partner.
+    ' A contract link is added, edited and another removed on tab 2, then saved with the partner.
     <Fact>
     Public Sub ContractLinksAreSavedWithThePartner()
         Dim form As frmPartner = OpenPartner("PTA", 1)
@@ -234,7 +234,7 @@ Public Class PartnersTests
         Assert.Equal(before, Codes(form.TDBGridContract))
     End Sub
 
-    ' J11 for company 02, whose configuration comes from 01: a B2B link to 01's customer CC001 is shown
+    ' For company 02, whose configuration comes from 01: a B2B link to 01's customer CC001 is shown
     ' with its on-credit flag and saved.
     <Fact>
     Public Sub B2BLinkToTheConfigSuppliersCustomer()
@@ -248,7 +248,7 @@ Public Class PartnersTests
         Assert.Equal("CC001|S-X", CStr(GDatabase.Scalar("SELECT ContractCustomer_Code || '|' || TicketSellerID FROM PartnerB2B WHERE Partner_Code='PTX'")))
     End Sub
 
-    ' J10 (contract list): print entry "0" writes PartnerContracts.txt and opens it.
+    ' The partner's contracts: print entry "0" writes PartnerContracts.txt and opens it.
     <Fact>
     Public Sub PrintsTheContractList()
         Dim form As frmPartner = OpenPartner("PTA", 1)
@@ -262,7 +262,7 @@ Public Class PartnersTests
         Assert.EndsWith("PartnerContracts.txt", IO.File.ReadAllLines(Opened).Single())
     End Sub
 
-    ' J11: a B2B link is added, the header sorts and reverses (the link to an unknown customer is not
+    ' A B2B link is added, the header sorts and reverses (the link to an unknown customer is not
     ' shown, and the columns stay), print writes b2b.txt, a link is removed, and the rest is saved
     ' with the partner.
     <Fact>
@@ -288,7 +288,7 @@ Public Class PartnersTests
         Assert.Equal("CC002|S-B", CStr(GDatabase.Scalar("SELECT GROUP_CONCAT(ContractCustomer_Code || '|' || TicketSellerID) FROM PartnerB2B WHERE Partner_Code='PTA'")))
     End Sub
 
-    ' J13: a contract is created and edited from the list; deleting one linked to partners shows
+    ' A contract is created and edited from the list; deleting one linked to partners shows
     ' them first: Cancel keeps it (and says so), OK deletes it with its links.
     <Fact>
     Public Sub ContractListCreatesEditsAndDeletes()

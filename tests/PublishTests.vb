@@ -3,9 +3,9 @@ Imports System.Reflection
 Imports GData
 Imports GUIDta
 
-' Catalogue publication: from the partner form (J9, J10) as company 01's administrator on partner
+' Catalogue publication: from the partner form (and its prints) as company 01's administrator on partner
 ' PB9 (cash desk WEB) linked to PBA (ticket D1A: publishes), PBB (unknown ticket NOPE: fails) and
-' PBC (favourite domain South Valley, not company 01's); automatic (J4) on company P4, partner PP
+' PBC (favourite domain South Valley, not company 01's); automatic on company P4, partner PP
 ' linked to C4A and to C3F (unknown ticket NOPE: fails), with its OK and KO mail subscribers.
 Public Class PublishTests
     Implements IDisposable
@@ -78,7 +78,7 @@ Public Class PublishTests
         Return Answer(Sub() form.cmdPublish.PerformClick())
     End Function
 
-    ' J9: the selected contracts go to the platform (catalogue and contractor files), their state and
+    ' The selected contracts go to the platform (catalogue and contractor files), their state and
     ' date are saved and shown; the failure's reason is in the partner's report; the contract on
     ' another domain is held back with its message; Show log opens the report.
     <Fact>
@@ -117,7 +117,7 @@ Public Class PublishTests
         Assert.StartsWith(expected, State("PB9", "PBA"))
     End Sub
 
-    ' J10: print entries 1 and 2 read the published catalogue back and open catalogue.txt.
+    ' Print entries 1 and 2 read the published catalogue back and open catalogue.txt.
     <Theory>
     <InlineData(1, "Catalogue copy (PBA)", "701      1         1      D1A ")>
     <InlineData(2, "Catalogue translation (PBA)", "Password: secret1")>
@@ -140,7 +140,7 @@ Public Class PublishTests
         Assert.Contains(expected, text)
     End Sub
 
-    ' J4 from the program's start: the run's log and one mail with the partner's report attached, to
+    ' Automatic, from the program's start: the run's log and one mail with the partner's report attached, to
     ' the subscribers of the outcome.
     <Fact>
     Public Sub AutomaticPublicationMailsTheReports()

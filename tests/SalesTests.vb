@@ -3,7 +3,7 @@ Imports System.IO
 Imports GData
 Imports GUIDta
 
-' Sale generation (J14 from the menu's dialog, J3 automatic) on a company of its own, S5: partner P5
+' Sale generation (from the menu's dialog, and automatic) on a company of its own, S5: partner P5
 ' (cash desk W5) linked to contracts C5A and C5B; orders A1 (C5A, two days ago), A2 (C5A, today) and
 ' B1 (C5B, two days ago, with a failed item, so it never integrates).
 Public Class SalesTests
@@ -33,7 +33,7 @@ Public Class SalesTests
         Return String.Join(",", GDatabase.GetTable("SELECT Id FROM WebOrder WHERE CompanyCode='S5' AND IntegrationDate IS NOT NULL ORDER BY Id").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
     End Function
 
-    ' J14: the menu's dialog runs frmSaleGeneration for the ticked contracts (none: all), the date and
+    ' The menu's dialog runs frmSaleGeneration for the ticked contracts (none: all), the date and
     ' the all-orders flag; the generation window shows the generator's events and the outcome.
     <Theory>
     <InlineData("C5A", -1, False, "A1", "Integration succeeded")>
@@ -105,7 +105,7 @@ Public Class SalesTests
         Assert.Equal(expected, Integrated())
     End Sub
 
-    ' J3 from the program's start: the report mail with the generator's log goes to the OK
+    ' Automatic, from the program's start: the report mail with the generator's log goes to the OK
     ' subscribers when every order integrated, else to the KO ones.
     <Theory>
     <InlineData("catalog=C5A accdate=-1", "A1", "ok@s5.test")>
