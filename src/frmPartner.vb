@@ -176,9 +176,7 @@ Public Class frmPartner
         End If
 
         If B2Bs IsNot Nothing Then
-            ' Columns(1) is CB2B_CCLABEL and Columns(3) below is CB2B_ONCREDIT. These literals
-            ' must follow the constants if the column order changes.
-            With TDBGridB2B.Columns(1).ValueItems
+            With TDBGridB2B.Columns(CB2B_CCLABEL).ValueItems
                 .Translate = True
                 For Each cc As GContractCustomer In B2Bs.Values
                     vi = New C1.Win.C1TrueDBGrid.ValueItem
@@ -189,7 +187,7 @@ Public Class frmPartner
             End With
         End If
 
-        With TDBGridB2B.Columns(3).ValueItems
+        With TDBGridB2B.Columns(CB2B_ONCREDIT).ValueItems
             .Translate = True
             vi = New C1.Win.C1TrueDBGrid.ValueItem
             vi.Value = Boolean.TrueString
@@ -209,7 +207,7 @@ Public Class frmPartner
         Dim mb As New GBasic.GMessage
         Dim found As Boolean
         Dim vi As New C1.Win.C1TrueDBGrid.ValueItem
-        Dim MyDateScript As New GBasic.GBDate
+        Dim nullDate As New GBasic.GBDate
 
         GUI.GTDBGrid.SetStandardStyle(TDBGridContract, True)
 
@@ -293,13 +291,13 @@ Public Class frmPartner
         End With
 
         'date bidon pour vider le champ lors des requetes
-        MyDateScript.SetDateNull()
+        nullDate.SetDateNull()
         With TDBGridContract.Columns(CWC_LPUBDAT).ValueItems
             .Translate = True
             vi = New C1.Win.C1TrueDBGrid.ValueItem
             ' The value item must equal the exact string DateTimeFormatString gives for the null
             ' date. Only then do unpublished contracts show an empty date.
-            vi.Value = MyDateScript.DateTimeFormatString()
+            vi.Value = nullDate.DateTimeFormatString()
             vi.DisplayValue = ""
             .Values.Add(vi)
         End With
@@ -472,12 +470,9 @@ Public Class frmPartner
     End Sub
 
     Private Sub frmWebPartner_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        Dim typeMessageBox As GUI.GDeclaration.ETypeMessageBox
-
         ' The prompt appears only for users allowed to update. Answering No cancels the close.
         If Modify And AllowUpd Then
-            typeMessageBox = GUI.GDeclaration.ETypeMessageBox.TEOK_CANCEL_RET
-            If GUI.GMessageBox.Display(typeMessageBox) = MsgBoxResult.No Then
+            If GUI.GMessageBox.Display(GUI.GDeclaration.ETypeMessageBox.TEOK_CANCEL_RET) = MsgBoxResult.No Then
                 e.Cancel = True
             End If
         End If
@@ -654,11 +649,11 @@ Public Class frmPartner
 
         ' All four credential fields must be non-empty. They are not checked for format; only
         ' cmdConnectionTest probes the URL.
-        Dim ok_ As Boolean = Me.txtClientName.Text <> "" And Me.txtPassword.Text <> "" And Me.txtUrl.Text <> "" And Me.txtUserName.Text <> ""
+        Dim credentialsComplete As Boolean = Me.txtClientName.Text <> "" And Me.txtPassword.Text <> "" And Me.txtUrl.Text <> "" And Me.txtUserName.Text <> ""
 
-        Me.cmdUpdatePointOfSale.Enabled = ok_
-        Me.cmdConnectionTest.Enabled = ok_
-        Me.cmdSavePublicKeyList.Enabled = ok_ And Me.companyUseOCC
+        Me.cmdUpdatePointOfSale.Enabled = credentialsComplete
+        Me.cmdConnectionTest.Enabled = credentialsComplete
+        Me.cmdSavePublicKeyList.Enabled = credentialsComplete And Me.companyUseOCC
     End Sub
 
     Private Sub LoadCmbPartnerType()
@@ -678,32 +673,32 @@ Public Class frmPartner
 
     Private Sub LoadGcmbUserCode()
         Dim SQL As String
-        Dim ctl As New GBasic.GItemList(True, True)
+        Dim items As New GBasic.GItemList(True, True)
         Dim item As GBasic.GItem
         Dim RdoReport As GBasic.GMDBResultSet = Nothing
-        Dim SdtrText As New GBasic.GBString
+        Dim fieldText As New GBasic.GBString
 
         SQL = "SELECT Code,CompanyCode,Name FROM Cashier WHERE CompanyCode" & UI.Company.ConfigCodeToSQLEgal(True)
         SQL = SQL & " ORDER by Code, CompanyCode"
         If GGlobal.GDataGDGlobal_definst.GD.ExecuteQueryWithResultNoNbr(SQL, RdoReport) Then
             While Not RdoReport.EOF
-                SdtrText.SQLToVB(RdoReport.rdoColumns("Code").Value)
+                fieldText.SQLToVB(RdoReport.rdoColumns("Code").Value)
                 item = New GBasic.GItem
-                item.Code = SdtrText.Value
+                item.Code = fieldText.Value
 
                 item.Label = item.Code
 
-                SdtrText.SQLToVB(RdoReport.rdoColumns("CompanyCode").Value)
-                item.Suffix = SdtrText.Value
+                fieldText.SQLToVB(RdoReport.rdoColumns("CompanyCode").Value)
+                item.Suffix = fieldText.Value
 
-                SdtrText.SQLToVB(RdoReport.rdoColumns("Name").Value)
+                fieldText.SQLToVB(RdoReport.rdoColumns("Name").Value)
                 item.Label = item.Label.PadRight(6, " "c)
-                item.Label = item.Label & SdtrText.Value
-                ctl.Add(item)
+                item.Label = item.Label & fieldText.Value
+                items.Add(item)
                 RdoReport.MoveNext()
             End While
         End If
-        GcmbUserCode.SetItemList(ctl)
+        GcmbUserCode.SetItemList(items)
     End Sub
 
     Private Sub mskPartnerId_Change(ByVal Sender As Object, ByVal e As System.EventArgs) Handles mskCode.Change
@@ -875,9 +870,9 @@ Public Class frmPartner
 
         ' The subform receives the contracts as they stand in the grid, including unsaved changes,
         ' not the stored ones.
-        Dim frmContract As New GUIDta.frmPartnerContract(pc, partner, GetAllPartnerContractsFromGrid())
+        Dim partnerContractForm As New GUIDta.frmPartnerContract(pc, partner, GetAllPartnerContractsFromGrid())
 
-        If frmContract.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+        If partnerContractForm.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             FillRowContract(TDBGridContract.Bookmark, pc)
             TDBGridContract.Refresh()
             Me.Modify = True
@@ -922,8 +917,8 @@ fin:
     Private Sub cmdAddWebContract_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAddContract.Click
         Dim pc As New GDta.GPartnerContract
 
-        Dim frmContract As New GUIDta.frmPartnerContract(pc, partner, GetAllPartnerContractsFromGrid())
-        If frmContract.ShowDialog() = DialogResult.OK Then
+        Dim partnerContractForm As New GUIDta.frmPartnerContract(pc, partner, GetAllPartnerContractsFromGrid())
+        If partnerContractForm.ShowDialog() = DialogResult.OK Then
             AddRowContract(pc)
             Modify = True
         End If
@@ -1091,16 +1086,16 @@ fin:
             ' detail text, -3 without it, and other negative values show nothing.
             If SelectedContract.FavouriteDomain > 0 Then
                 Dim msg As String = String.Empty
-                Dim nbError As Integer = TestDomain(SelectedContract.FavouriteDomain, SelectedContract.Contract_Code.Value, msg)
-                If nbError < 0 Then
-                    If nbError = -2 Then
-                        Dim mgsErr As String = GetMessage(EfrmPartner.EDomainMismatch) & msg
+                Dim domainCheck As Integer = TestDomain(SelectedContract.FavouriteDomain, SelectedContract.Contract_Code.Value, msg)
+                If domainCheck < 0 Then
+                    If domainCheck = -2 Then
+                        Dim msgErr As String = GetMessage(EfrmPartner.EDomainMismatch) & msg
                         Dim caption As String = GetMessage(EfrmPartner.EPublishingCatalog) & " " & SelectedContract.Contract_Code.Value
-                        GUI.GMessageBox.Exclamation(mgsErr, caption)
-                    ElseIf nbError = -3 Then
-                        Dim mgsErr As String = GetMessage(EfrmPartner.EDomainMismatch)
+                        GUI.GMessageBox.Exclamation(msgErr, caption)
+                    ElseIf domainCheck = -3 Then
+                        Dim msgErr As String = GetMessage(EfrmPartner.EDomainMismatch)
                         Dim caption As String = GetMessage(EfrmPartner.EPublishingCatalog) & " " & SelectedContract.Contract_Code.Value
-                        GUI.GMessageBox.Exclamation(mgsErr, caption)
+                        GUI.GMessageBox.Exclamation(msgErr, caption)
                     End If
                     Continue For
                 End If
@@ -1178,7 +1173,7 @@ fin:
         ' Only errors and warnings are counted. Other levels are logged only.
         Select Case err.Level
             Case GBasic.GDeclaration.EErrorLevel.EError
-                UpdatePublishStatus(GDta.GGDta.MMessage.FindMessage(1, 3))
+                UpdatePublishStatus(GDta.GGDta.MMessage.FindMessage(1, GDta.GDeclaration.ELastPublishState.EKO))
                 nbErrors += 1
             Case GBasic.GDeclaration.EErrorLevel.EWarning
                 nbWarnings += 1
@@ -1411,8 +1406,7 @@ fin:
                             pos_map_item.CashDeskId = GetCashDeskNumber().ToString()
                         End If
 
-                        Dim map As ConfigurationService.PosMapItem() = New List(Of ConfigurationService.PosMapItem) From {pos_map_item}.ToArray
-                        newPos.ContractorPosMap = map
+                        newPos.ContractorPosMap = {pos_map_item}
                         ' Counted before the save, so the reported total includes failed saves.
                         nbPosUpdate += 1
                         Try
@@ -1596,9 +1590,9 @@ fin:
             End If
             Return 63
         Else
-            Dim test As Integer
-            If Integer.TryParse(Me.GcmbCashDeskCode.Text, test) Then
-                Return test
+            Dim cashDeskNumber As Integer
+            If Integer.TryParse(Me.GcmbCashDeskCode.Text, cashDeskNumber) Then
+                Return cashDeskNumber
             Else
                 Return 63
             End If
