@@ -174,9 +174,7 @@ Friend Class frmConfig
         ' Nothing is written unless a change handler has set Modify. The dialog closes either way.
         If Modify Then
 
-            ' The brackets let the keyword serve as a variable name. The unbracketed CType further
-            ' down is still the conversion operator.
-            Dim [CType] As GDta.GDeclaration.EControlType = CType(CInt(DirectCast(cmbControlType.SelectedItem, GBasic.GItem).Code), GDta.GDeclaration.EControlType)
+            Dim selectedControlType As GDta.GDeclaration.EControlType = CType(CInt(DirectCast(cmbControlType.SelectedItem, GBasic.GItem).Code), GDta.GDeclaration.EControlType)
 
             'CONTROL CHANGE
 
@@ -185,7 +183,7 @@ Friend Class frmConfig
                 ' if some contract has already been published.
                 If ExistPublished() Then MsgBox(GetMessage(frmConfig.EfrmConfig.ENewPublishingRequired), MsgBoxStyle.Information, Me.Text)
             End If
-            Select Case [CType]
+            Select Case selectedControlType
                 Case GDta.GDeclaration.EControlType.Control370
                     ' A new configuration object of the chosen type is built from the dialog's
                     ' fields instead of editing the loaded one.
@@ -233,7 +231,7 @@ Friend Class frmConfig
                 .AddPayment2.Value = gcmbAddPayment2.GetSelectedCode()
                 .AddPay1Attribute.Value = gcmbAddPaym1Attribute.GetSelectedCode()
                 .AddPay2Attribute.Value = gcmbAddPay2Attribute.GetSelectedCode()
-                .ACType = [CType]
+                .ACType = selectedControlType
                 ' PublishWarning is rebuilt by adding up the codes of the checked messages. For
                 ' example, codes 1 and 4 give 5. This matches the And test in Load_chkWarningList
                 ' only while each code is a distinct bit.
@@ -255,10 +253,10 @@ Friend Class frmConfig
                 If Update Then
                     'recharge la liste de language
                     For I As Integer = 0 To Me.lstSelectedLanguageList.Items.Count - 1
-                        Dim A As New GDta.GSupportedLanguage
-                        A.CompanyCode.Value = GGlobal.DTAConfig.CompanyCode.Value
-                        A.LanguageCode = CType(lstSelectedLanguageList.Items(I), LanguageItem).Value
-                        GGlobal.DTAConfig.SupportedLanguages.Add(A)
+                        Dim supportedLanguage As New GDta.GSupportedLanguage
+                        supportedLanguage.CompanyCode.Value = GGlobal.DTAConfig.CompanyCode.Value
+                        supportedLanguage.LanguageCode = CType(lstSelectedLanguageList.Items(I), LanguageItem).Value
+                        GGlobal.DTAConfig.SupportedLanguages.Add(supportedLanguage)
 
                     Next I
                 End If
@@ -266,12 +264,12 @@ Friend Class frmConfig
                 ' matching the check in UpdateContext.
                 If Update And IsFlexSpaceEnabled Then
                     For I As Integer = 0 To Me.lstSelectedManufacturerList.Items.Count - 1
-                        Dim Asm As New GDta.GSupportedManufacturer
-                        Dim lst As ListItem = CType(Me.lstSelectedManufacturerList.Items(I), ListItem)
-                        Asm.CompanyCode.Value = GGlobal.DTAConfig.CompanyCode.Value
-                        Asm.ManufacturerCode.Value = lst.Value
-                        Asm.ManufacturerLabel.Value = lst.Label.Value
-                        GGlobal.DTAConfig.SupportedManufacturers.Add(Asm)
+                        Dim supportedManufacturer As New GDta.GSupportedManufacturer
+                        Dim manufacturerItem As ListItem = CType(Me.lstSelectedManufacturerList.Items(I), ListItem)
+                        supportedManufacturer.CompanyCode.Value = GGlobal.DTAConfig.CompanyCode.Value
+                        supportedManufacturer.ManufacturerCode.Value = manufacturerItem.Value
+                        supportedManufacturer.ManufacturerLabel.Value = manufacturerItem.Label.Value
+                        GGlobal.DTAConfig.SupportedManufacturers.Add(supportedManufacturer)
                     Next I
                 End If
                 ' The background picture is written only after the configuration save succeeds.
@@ -595,7 +593,7 @@ Friend Class frmConfig
         Me.cmbControlType.Items.Clear()
         ' ControlNone is always the first item, so index 0 means no access control.
         I.Code = CStr(GDta.GDeclaration.EControlType.ControlNone)
-        I.Label = ML.FindMessage(GDta.GDeclaration.EDTAMessages.MControlType, 0)
+        I.Label = ML.FindMessage(GDta.GDeclaration.EDTAMessages.MControlType, GDta.GDeclaration.EControlType.ControlNone)
         cmbControlType.Items.Add(I)
 
         ' At most one more item is added, for the current access control's type.
@@ -604,12 +602,12 @@ Friend Class frmConfig
                 Case GSDControl.GAccessControl.AccessControlTypeEnum.Control370
                     I = New GBasic.GItem
                     I.Code = GDta.GDeclaration.EControlType.Control370
-                    I.Label = ML.FindMessage(GDta.GDeclaration.EDTAMessages.MControlType, 1)
+                    I.Label = ML.FindMessage(GDta.GDeclaration.EDTAMessages.MControlType, GDta.GDeclaration.EControlType.Control370)
                     cmbControlType.Items.Add(I)
                 Case GSDControl.GAccessControl.AccessControlTypeEnum.ControlHS2
                     I = New GBasic.GItem
                     I.Code = GDta.GDeclaration.EControlType.ControlHS2
-                    I.Label = ML.FindMessage(GDta.GDeclaration.EDTAMessages.MControlType, 2)
+                    I.Label = ML.FindMessage(GDta.GDeclaration.EDTAMessages.MControlType, GDta.GDeclaration.EControlType.ControlHS2)
                     cmbControlType.Items.Add(I)
             End Select
         End If
@@ -638,14 +636,14 @@ Friend Class frmConfig
     Private Sub cmbControlType_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbControlType.SelectedValueChanged
         ' Static, so the value survives between calls. It is cleared while the selection is reset,
         ' so that the programmatic change does not prompt again.
-        Static test As Boolean = True
+        Static promptOnChange As Boolean = True
         ' No prompt during loading, because Load sets the index before FormLoaded is True.
-        If FormLoaded And test Then
+        If FormLoaded And promptOnChange Then
             If MsgBox(GetMessage(frmConfig.EfrmConfig.EMsgChangeACSyst), MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, Me.Text) = MsgBoxResult.Cancel Then
-                test = False
+                promptOnChange = False
                 ' Cancel restores the index that matches the saved access-control type.
                 cmbControlType.SelectedIndex = IIf(GGlobal.DTAConfig.ACType = GDta.GDeclaration.EControlType.ControlNone, 0, 1)
-                test = True
+                promptOnChange = True
             Else
                 NewPublishingRequired = True
             End If
@@ -693,9 +691,7 @@ Friend Class frmConfig
             lstSelectedLanguageList.Items.Add(New LanguageItem(SupportedLanguage0.LanguageCode))
         Next SupportedLanguage0
 
-        Dim LanguageCode() As GData.GDeclaration.EListLanguage
-        LanguageCode = GGlobal.GDataGDGlobal_definst.GD.GetLanguagesInUse()
-        For Each Language As GData.GDeclaration.EListLanguage In LanguageCode
+        For Each Language As GData.GDeclaration.EListLanguage In GGlobal.GDataGDGlobal_definst.GD.GetLanguagesInUse()
             Dim Found As Boolean = False
             For Each SupportedLanguage0 As GDta.GSupportedLanguage In SupportedLanguages
                 If (Language = SupportedLanguage0.LanguageCode) Then
@@ -875,12 +871,12 @@ Friend Class frmConfig
         ' this column only.
         With WebCashDeskGrid.Columns(CACDOMAINLABEL).ValueItems
             .Translate = True
-            For Each Client As GSDControl.GACSkiDomain In GSDControl.GACSkiDomain.GetAllDomains
+            For Each skiDomain As GSDControl.GACSkiDomain In GSDControl.GACSkiDomain.GetAllDomains
                 VI = New C1.Win.C1TrueDBGrid.ValueItem()
-                VI.Value = CStr(Client.SDCompanyID)
-                VI.DisplayValue = Client.SDLabel
+                VI.Value = CStr(skiDomain.SDCompanyID)
+                VI.DisplayValue = skiDomain.SDLabel
                 .Values.Add(VI)
-            Next Client
+            Next skiDomain
         End With
         If TypeOf GGlobal.DTAConfig Is GDta.G370Config Then
             With WebCashDeskGrid.Columns(CACASHDESKID).ValueItems
@@ -917,8 +913,7 @@ Friend Class frmConfig
         ACWebCashDesk = webCashDeskList(WebCashDeskGrid.Bookmark + 1)
         Dim ACWebCashDeskForm As frm370WebCashDesk
         ACWebCashDeskForm = New frm370WebCashDesk(ACWebCashDesk)
-        Dim res As DialogResult = ACWebCashDeskForm.ShowDialog()
-        If res = Windows.Forms.DialogResult.OK Then
+        If ACWebCashDeskForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' The grid row is refilled from the object that was passed to the dialog.
             FillRowACWCD(WebCashDeskGrid.Bookmark, ACWebCashDesk)
             UpdateContext()
@@ -934,16 +929,15 @@ Friend Class frmConfig
 
         Cursor = Cursors.WaitCursor
 
-        Dim res As DialogResult = ACWebCashDeskForm.ShowDialog()
 
 
-        If res = Windows.Forms.DialogResult.OK Then
+        If ACWebCashDeskForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             webCashDeskList.Add(ACWebCashDesk)
             ' When the list was empty, the array has no rows to insert after, so it is
             ' redimensioned to one row instead.
             If webCashDeskList.Count <> 1 Then
                 WebCashDeskGrid.Update()
-                Xacwcd.Insert(1, webCashDeskList.Count - 1)
+                Xacwcd.Insert(GUI.GXArray.IDIM_Y, webCashDeskList.Count - 1)
             Else
                 Xacwcd.Redim(0, webCashDeskList.Count - 1, CACDOMAIN, NBCOL - 1)
             End If
@@ -958,10 +952,8 @@ Friend Class frmConfig
 
     Private Sub cmdDeleteACWebCashDesk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDeleteACWebCashDesk.Click
         Dim ACWebCashDesk As New GDta.G370WebCashDesk
-        Dim typemessagebox As GUI.GDeclaration.ETypeMessageBox = GUI.GDeclaration.ETypeMessageBox.TYesNoDefaultNo
-        Dim result As MsgBoxResult = GUI.GMessageBox.Display(typemessagebox)
 
-        If result = MsgBoxResult.Yes Then
+        If GUI.GMessageBox.Display(GUI.GDeclaration.ETypeMessageBox.TYesNoDefaultNo) = MsgBoxResult.Yes Then
 
             Cursor = Cursors.WaitCursor
             Dim idx As Integer = WebCashDeskGrid.Bookmark
@@ -969,7 +961,7 @@ Friend Class frmConfig
             ' Same offset as in the open handler: the list index is Bookmark + 1.
             webCashDeskList.Remove(idx + 1)
 
-            Xacwcd.Delete(1, idx)
+            Xacwcd.Delete(GUI.GXArray.IDIM_Y, idx)
 
             ' After removal, the selection moves to the previous row, or stays on the first one.
             If webCashDeskList.Count > 0 Then
