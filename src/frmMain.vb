@@ -89,8 +89,7 @@ End Enum
 		mnuHelpSummary.Text = GetMessage(EfrmMain.EmnuHelpSummary)
         mnuPartner.Text = GGlobal.UI.GetPluralObjectTypeName(EObjectType.EPartner)
         mnuContract.Text = GGlobal.UI.GetPluralObjectTypeName(EObjectType.EContract)
-        ' 6 is the value of EfrmMain.EmnuSale.
-        mnuSale.Text = MMessage.FindMessage(1, 6)
+        mnuSale.Text = GetMessage(EfrmMain.EmnuSale)
         mnuOrderFollowUp.Text = GetMessage(EfrmMain.EmnuSaleFollowUp)
         mnuSaleFollowUp.Text = GetMessage(EfrmMain.EmnuSaleGeneration)
 
@@ -215,10 +214,10 @@ End Enum
     End Sub
 
 	Public Sub mnuConfig_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuConfig.Click
-		Dim config As New frmConfig
+		Dim configForm As New frmConfig
 
-		config.ShowDialog()
-		config.Dispose()
+		configForm.ShowDialog()
+		configForm.Dispose()
 	End Sub
 
 
@@ -228,15 +227,15 @@ End Enum
 
 
     Public Sub mnuPartner_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPartner.Click
-        Dim partner As New frmPartnerList
-        partner.ShowDialog()
-        partner.Dispose()
+        Dim partnerList As New frmPartnerList
+        partnerList.ShowDialog()
+        partnerList.Dispose()
     End Sub
 
     Private Sub mnuWebContract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuContract.Click
-        Dim contract As New frmContractList
-        contract.ShowDialog()
-        contract.Dispose()
+        Dim contractList As New frmContractList
+        contractList.ShowDialog()
+        contractList.Dispose()
     End Sub
 
     Public Sub mnuHelpSummary_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHelpSummary.Click
@@ -285,8 +284,8 @@ End Enum
         ' Each contract adds exactly four arguments in this order: ClientID, Login, Password,
         ' Contract_CompanyCode. Changing the order changes what each position means. With no
         ' partners or contracts, the tool starts with no arguments.
-        For Each parc As GPartner In GGDta.GetPartners(UI.Company.Code)
-            For Each PC As GPartnerContract In parc.GetContracts()
+        For Each partner As GPartner In GGDta.GetPartners(UI.Company.Code)
+            For Each PC As GPartnerContract In partner.GetContracts()
                 argument = argument & " " & QuoteArgument(PC.ClientID.Value)
                 argument = argument & " " & QuoteArgument(PC.Login.Value)
                 argument = argument & " " & QuoteArgument(PC.Password.Value)
