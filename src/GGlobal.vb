@@ -199,7 +199,7 @@ Module GGlobal
 
     Private Sub RunAuto(ByVal Args As ReadOnlyCollection(Of String))
         Dim CompanyCode As String = String.Empty
-        Dim CatalogsList As String = String.Empty
+        Dim CatalogArgument As String = String.Empty
         Dim accdate As String = String.Empty
         Dim PubCat As String = String.Empty
         Dim i As Integer
@@ -217,7 +217,7 @@ Module GGlobal
             End If
 
             If arg.StartsWith("catalog") Then
-                CatalogsList = Args(i)
+                CatalogArgument = Args(i)
             End If
             If arg.StartsWith("pubcat") Then
                 PubCat = Args(i)
@@ -264,15 +264,15 @@ Module GGlobal
                 End If
 
                 Dim CatalogList As New GCollectionGPartnerContract
-                If Not String.IsNullOrEmpty(CatalogsList) AndAlso CatalogsList.IndexOf("="c) > 0 Then
-                    CatalogsList = CatalogsList.Substring(CatalogsList.IndexOf("="c) + 1)
-                    Dim SalesList As String() = CatalogsList.Split(";"c)
+                If Not String.IsNullOrEmpty(CatalogArgument) AndAlso CatalogArgument.IndexOf("="c) > 0 Then
+                    CatalogArgument = CatalogArgument.Substring(CatalogArgument.IndexOf("="c) + 1)
+                    Dim ContractCodes As String() = CatalogArgument.Split(";"c)
 
-                    If SalesList.Length > 0 Then
+                    If ContractCodes.Length > 0 Then
 
                         Dim contractlink As GPartnerContract
                         Dim webContract As GContract
-                        For Each ContractString As String In SalesList
+                        For Each ContractString As String In ContractCodes
                             webContract = New GContract
 
                             If webContract.Find(UI.Company.Code, New GBasic.GBString(ContractString)) Then
@@ -312,7 +312,7 @@ Module GGlobal
                 End If
 
                 LogPath = SaleGenerator.GetLogFilePath
-                MailTitle = MMessage.FindMessage(20, 2) & " " & Now.ToShortDateString() & " " & Now.ToShortTimeString()
+                MailTitle = MMessage.FindMessage(20, Elabel.ESubject) & " " & Now.ToShortDateString() & " " & Now.ToShortTimeString()
             Else
                 ' publication automatique
 
