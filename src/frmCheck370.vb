@@ -18,8 +18,7 @@ Public Class frmCheck370
 
     ''' <summary>
     ''' Each member's position is its message number in group 18 of the message table. GetMessage
-    ''' passes the member, and the code also uses literal numbers 0, 2-15 that match these
-    ''' positions. Inserting or reordering members therefore shifts every caption and error text.
+    ''' passes the member. Inserting or reordering members therefore shifts every caption and error text.
     ''' </summary>
     Private Enum EfrmCheck370
         ETitle
@@ -45,8 +44,7 @@ Public Class frmCheck370
     End Enum
 
     ''' <summary>
-    ''' Column indexes into X and tdbgDef. LoadMessage captions columns 0-5 by literal index, and
-    ''' the Redim calls use 5 as the last column, so these values must stay 0 to 5 in this order.
+    ''' Column indexes into X and tdbgDef.
     ''' </summary>
     Private Const CPART As Short = 0
     Private Const CONTR As Short = 1
@@ -104,7 +102,7 @@ Public Class frmCheck370
         Dim DeviceSerial As Integer
         Dim WebCashDesk As G370WebCashDesk
 
-        Msg = GGlobal.MMessage.FindMessage(18, 3) & "..."
+        Msg = GetMessage(EfrmCheck370.ElblProcess2) & "..."
         If Not LoadAllControledTicket(TicketsColl) Then
             ' Sortie du formulaire si problème de connexion
             Me.Close()
@@ -115,7 +113,7 @@ Public Class frmCheck370
         If Not GSDControl.GAccessControl.CurrentAccessControl.Connect(GGlobal.UI.Company.Code.Value).Value Then
             ' A row with no ticket, carrying only the connection message. It counts in NbLine like
             ' any other row.
-            SetXArrayValue(Nothing, GGlobal.MMessage.FindMessage(18, 15))
+            SetXArrayValue(Nothing, GetMessage(EfrmCheck370.ErrNoConnection))
             Return
         End If
 
@@ -131,11 +129,11 @@ Public Class frmCheck370
             ToolStripProgressBar.Value += 1
 
             ' Checks stop at the first missing property, so a ticket gets at most one row.
-            If PT.Domain.Value = "" Then SetXArrayValue(PT, GGlobal.MMessage.FindMessage(18, 5)) : GoTo NextTicket
+            If PT.Domain.Value = "" Then SetXArrayValue(PT, GetMessage(EfrmCheck370.ErrNoDomain)) : GoTo NextTicket
 
-            If PT.ConsumerCategory.Value = "" Then SetXArrayValue(PT, GGlobal.MMessage.FindMessage(18, 6)) : GoTo NextTicket
+            If PT.ConsumerCategory.Value = "" Then SetXArrayValue(PT, GetMessage(EfrmCheck370.ErrNoConSumer)) : GoTo NextTicket
 
-            If PT.Validity.Value = "" Then SetXArrayValue(PT, GGlobal.MMessage.FindMessage(18, 7)) : GoTo NextTicket
+            If PT.Validity.Value = "" Then SetXArrayValue(PT, GetMessage(EfrmCheck370.ErrNoValidity)) : GoTo NextTicket
 
             'Verification for precheck
             Filter.PriceGroup = New GPriceGroup
@@ -167,25 +165,25 @@ Public Class frmCheck370
             ' other code adds no row, and the ticket counts as correctly configured.
             Select Case VV.ErrorCode
                 Case "1"
-                    SetXArrayValue(PT, GGlobal.MMessage.FindMessage(18, 8))
+                    SetXArrayValue(PT, GetMessage(EfrmCheck370.ErrUCompany))
                     GoTo NextTicket
                 Case "2"
-                    SetXArrayValue(PT, GGlobal.MMessage.FindMessage(18, 9))
+                    SetXArrayValue(PT, GetMessage(EfrmCheck370.ErrUTicket))
                     GoTo NextTicket
                 Case "3"
-                    SetXArrayValue(PT, GGlobal.MMessage.FindMessage(18, 10))
+                    SetXArrayValue(PT, GetMessage(EfrmCheck370.ErrUValidity))
                     GoTo NextTicket
                 Case "4"
-                    SetXArrayValue(PT, GGlobal.MMessage.FindMessage(18, 11))
+                    SetXArrayValue(PT, GetMessage(EfrmCheck370.ErrVirtValidity))
                     GoTo NextTicket
                 Case "5"
-                    SetXArrayValue(PT, GGlobal.MMessage.FindMessage(18, 12))
+                    SetXArrayValue(PT, GetMessage(EfrmCheck370.ErrUConsumer))
                     GoTo NextTicket
                 Case "6"
-                    SetXArrayValue(PT, GGlobal.MMessage.FindMessage(18, 13))
+                    SetXArrayValue(PT, GetMessage(EfrmCheck370.ErrVirtConsumer))
                     GoTo NextTicket
                 Case "7"
-                    SetXArrayValue(PT, GGlobal.MMessage.FindMessage(18, 14))
+                    SetXArrayValue(PT, GetMessage(EfrmCheck370.ErrOCC))
                     GoTo NextTicket
             End Select
 
@@ -193,7 +191,7 @@ NextTicket:
         Next
 
         ' NbLine counts every row written, including a connection-error row.
-        DisplayStatus(NbLine.ToString & " " & GGlobal.MMessage.FindMessage(18, 4))
+        DisplayStatus(NbLine.ToString & " " & GetMessage(EfrmCheck370.ElblProcess3))
 
     End Sub
 
@@ -242,7 +240,7 @@ NextTicket:
     ''' <summary>Affichage des messages de l'utilitaire</summary>
     Private Sub LoadMessage()
 
-        Text = GGlobal.MMessage.FindMessage(18, 0)
+        Text = GetMessage(EfrmCheck370.ETitle)
 
         DisplayStatus("")
 
@@ -258,12 +256,12 @@ NextTicket:
 
 #Region "Grille"
 
-        tdbgDef.Columns(0).Caption = GGlobal.UI.GetSingleObjectTypeName(GDeclaration.EObjectType.EPartner)
-        tdbgDef.Columns(1).Caption = GGlobal.UI.GetSingleObjectTypeName(GDeclaration.EObjectType.EContract)
-        tdbgDef.Columns(2).Caption = GetMessage(EfrmCheck370.ElblCPRGR)
-        tdbgDef.Columns(3).Caption = GetMessage(EfrmCheck370.ElblCTICO)
-        tdbgDef.Columns(4).Caption = GetMessage(EfrmCheck370.ElblCTIUS)
-        tdbgDef.Columns(5).Caption = GetMessage(EfrmCheck370.ElblCMESS)
+        tdbgDef.Columns(CPART).Caption = GGlobal.UI.GetSingleObjectTypeName(GDeclaration.EObjectType.EPartner)
+        tdbgDef.Columns(CONTR).Caption = GGlobal.UI.GetSingleObjectTypeName(GDeclaration.EObjectType.EContract)
+        tdbgDef.Columns(CPRGR).Caption = GetMessage(EfrmCheck370.ElblCPRGR)
+        tdbgDef.Columns(CTICO).Caption = GetMessage(EfrmCheck370.ElblCTICO)
+        tdbgDef.Columns(CTIUS).Caption = GetMessage(EfrmCheck370.ElblCTIUS)
+        tdbgDef.Columns(CMESS).Caption = GetMessage(EfrmCheck370.ElblCMESS)
 
 #End Region
 
@@ -301,7 +299,7 @@ NextTicket:
         ' earlier run.
         TickCol = New GGenericCollection(Of GPublishedTicketAndProperties)
 
-        DisplayStatus(GGlobal.MMessage.FindMessage(18, 2) & "...")
+        DisplayStatus(GetMessage(EfrmCheck370.ElblProcess1) & "...")
 
         ParCol = GDta.GGDta.GetPartnerContracts(GGlobal.UI.Company.Code)
 
@@ -389,9 +387,9 @@ NextTicket:
         ' index NbLine - 1.
         If NbLine > 1 Then
             tdbgDef.Update()
-            X.Insert(1, NbLine - 1)
+            X.Insert(GXArray.IDIM_Y, NbLine - 1)
         Else
-            X.Redim(0, 0, 0, 5)
+            X.Redim(0, 0, 0, CNBCOL - 1)
         End If
 
         ' For a row with no ticket, the ticket columns stay empty and only the message is set.
@@ -418,7 +416,7 @@ NextTicket:
         NbLine = 0
         ' Zero rows and columns 0..5. This must stay in step with the Redim in SetXArrayValue and
         ' with CPART..CMESS.
-        X.Redim(0, -1, 0, 5)
+        X.Redim(0, -1, 0, CNBCOL - 1)
         X.BindToGrid(tdbgDef)
 
         tdbgDef.Splits.Item(0).ExtendRightColumn = True
