@@ -382,8 +382,7 @@ Public Class frmOrderFollowUp
     End Sub
 
     Private Sub LoadMessage()
-        ' Code 0 is ETitle, the first entry of EfrmOrderFollowUp.
-        Me.Text = GGlobal.MMessage.FindMessage(10, 0)
+        Me.Text = GetMessage(EfrmOrderFollowUp.ETitle)
 
         'Common SEL Code
 
@@ -430,9 +429,8 @@ Public Class frmOrderFollowUp
         Me.tdbgOrder.Columns(CPARTNER).Caption = GGlobal.UI.GetSingleObjectTypeName(GDeclaration.EObjectType.EPartner)
         Me.tdbgOrder.Columns(CCOLOR).Caption = ""
 
-        ' 26 and 27 are ElblcmbAccounted and ElblcmbWaiting in EfrmOrderFollowUp.
-        IntegrationDoneMsg = GGlobal.MMessage.FindMessage(10, 26)
-        IntegrationPendingMsg = GGlobal.MMessage.FindMessage(10, 27)
+        IntegrationDoneMsg = GetMessage(EfrmOrderFollowUp.ElblcmbAccounted)
+        IntegrationPendingMsg = GetMessage(EfrmOrderFollowUp.ElblcmbWaiting)
         cmdMoreCriteriaMsg = GetMessage(EfrmOrderFollowUp.EcmdMoreCriteria)
 
     End Sub
@@ -578,20 +576,18 @@ Public Class frmOrderFollowUp
         ' The first item of each list is blank and means "no criterion" in GetFilter.
         C = New ComboItem("", "")
         cmbOperationType.Items.Add(C)
-        ' 21 and 22 are ElblcmbSale and ElblcmbCancel. The item code is the EOperationType that
-        ' GetFilter casts back.
-        C = New ComboItem(EOperationType.ESale, GGlobal.MMessage.FindMessage(10, 21))
+        ' The item code is the EOperationType that GetFilter casts back.
+        C = New ComboItem(EOperationType.ESale, GetMessage(EfrmOrderFollowUp.ElblcmbSale))
         cmbOperationType.Items.Add(C)
-        C = New ComboItem(EOperationType.ECancel, GGlobal.MMessage.FindMessage(10, 22))
+        C = New ComboItem(EOperationType.ECancel, GetMessage(EfrmOrderFollowUp.ElblcmbCancel))
         cmbOperationType.Items.Add(C)
 
         C = New ComboItem("", "")
         cmbOrderStat.Items.Add(C)
-        ' 23 is ElblcmbNoErrors and 5 is ElblCmbError. GetFilter reads only the position of these
-        ' items.
-        C = New ComboItem("='0'", GGlobal.MMessage.FindMessage(10, 23))
+        ' GetFilter reads only the position of these items.
+        C = New ComboItem("='0'", GetMessage(EfrmOrderFollowUp.ElblcmbNoErrors))
         cmbOrderStat.Items.Add(C)
-        C = New ComboItem("<>'0'", GGlobal.MMessage.FindMessage(10, 5))
+        C = New ComboItem("<>'0'", GetMessage(EfrmOrderFollowUp.ElblCmbError))
         cmbOrderStat.Items.Add(C)
 
         C = New ComboItem("", "")
@@ -687,8 +683,7 @@ Public Class frmOrderFollowUp
 
         ' Loads the order of the current grid row through its hidden internal reference, with
         ' persistence depth 0.
-        Dim order As GDTAPersist.Order = GDTAPersist.Order.RetrieveOrderByInternalRef(CType(tdbgOrder.Columns(CORDER_IREF).Text, String), CType(0, GDTAPersist.PersistenceDepthEnum))
-        orderWindows.order = order
+        orderWindows.order = GDTAPersist.Order.RetrieveOrderByInternalRef(tdbgOrder.Columns(CORDER_IREF).Text, GDTAPersist.PersistenceDepthEnum.Full)
         ' Modal, so the wait cursor stays until the detail window closes.
         orderWindows.ShowDialog()
 
@@ -771,7 +766,7 @@ Public Class frmOrderFollowUp
                 xReport = GetOrderViewListReport()
             Case "1" 'Order 
                 ' Uses the current grid row's internal reference, like Open.
-                xReport = GetOrderViewReport(GDTAPersist.Order.RetrieveOrderByInternalRef(CType(tdbgOrder.Columns(CORDER_IREF).Text, String), CType(0, GDTAPersist.PersistenceDepthEnum)))
+                xReport = GetOrderViewReport(GDTAPersist.Order.RetrieveOrderByInternalRef(tdbgOrder.Columns(CORDER_IREF).Text, GDTAPersist.PersistenceDepthEnum.Full))
             Case "2" 'Detailled order list
                 xReport = GetDetailledOrderListReport()
             Case Else
@@ -959,9 +954,9 @@ Public Class frmOrderFollowUp
         ' identification. Other items produce a single row with their own quantity and empty
         ' identification and depot fields.
         If TypeOf item Is GDTAPersist.TicketOrderItem Then
-            Dim ticketItem As GDTAPersist.TicketOrderItem = CType(item, GDTAPersist.TicketOrderItem)
-            For Each barcodeTicket As GDTAPersist.TicketItem In ticketItem.TicketItems
-                With ticketItem
+            Dim ticketOrderItem As GDTAPersist.TicketOrderItem = CType(item, GDTAPersist.TicketOrderItem)
+            For Each barcodeTicket As GDTAPersist.TicketItem In ticketOrderItem.TicketItems
+                With ticketOrderItem
                     dataSet.OrderDetail.Rows.Add(New Object() {.ProductId, .PriceCategoryId, .TicketPrice, 1, barcodeTicket.Identification, GetBooleanValue(.IsDepotTicket)})
                 End With
             Next
@@ -979,14 +974,13 @@ Public Class frmOrderFollowUp
 
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         Dim errorId As GBasic.GBString = New GBasic.GBString
-        Dim TypeMessageBox As ETypeMessageBox = ETypeMessageBox.EConfirmation
 
         ' Nothing is deleted unless the user confirms.
-        If GUI.GMessageBox.Display(TypeMessageBox) = MsgBoxResult.Yes Then
+        If GUI.GMessageBox.Display(ETypeMessageBox.EConfirmation) = MsgBoxResult.Yes Then
             Me.Cursor = Cursors.WaitCursor
             ' Deletes the order of the current grid row through its internal reference. On success
             ' the grid is reloaded with the same filter.
-            If GGDta.DeleteOrder(New GBasic.GBString(CType(tdbgOrder.Columns(CORDER_IREF).Text, String)), True) Then
+            If GGDta.DeleteOrder(New GBasic.GBString(tdbgOrder.Columns(CORDER_IREF).Text), True) Then
                 LoadGrid()
                 tdbgOrder.Refresh()
             Else
