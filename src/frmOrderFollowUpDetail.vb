@@ -104,7 +104,7 @@ Public Class frmOrderFollowUpDetail
             Me.TreeViewOrder.Nodes.Add(mainNode)
             ' Called only after all child nodes are added, so the root keeps the None icon. An
             ' order with no contact, attributes or items would get the leaf icon instead.
-            SetImageIndex(mainNode, 0)
+            SetImageIndex(mainNode, ObjectImage.None)
             mainNode.Expand()
             ' Selecting the root raises AfterSelect, which fills the property list with the
             ' order's own details as soon as the form opens.
@@ -143,7 +143,7 @@ Public Class frmOrderFollowUpDetail
                 contactNode.Text = String.Format("B2BContact ({0})", .Name.Value)
             End With
         ElseIf TypeOf contact Is GDta.GGroupContact Then
-            'MKT-222 Displaying a custom label for the group contacts
+            'Displaying a custom label for the group contacts
             With CType(contact, GDta.GGroupContact)
                 contactNode.Text = String.Format("GroupContact ({0})", .Name.Value)
             End With
@@ -177,21 +177,21 @@ Public Class frmOrderFollowUpDetail
     Private Function GetAddressNode(ByVal address As GDta.GAddress) As TreeNode
         Dim adressNode As New TreeNode(String.Format("Address ({0})", address.Position))
         adressNode.Tag = address
-        SetImageIndex(adressNode, 0)
+        SetImageIndex(adressNode, ObjectImage.None)
         Return adressNode
     End Function
 
     Private Function GetAttributeNode(ByVal attribute As GDta.GContactAttribute) As TreeNode
         Dim attributeNode As New TreeNode(String.Format("Attribute ({0})", attribute.AKey.Value))
         attributeNode.Tag = attribute
-        SetImageIndex(attributeNode, 0)
+        SetImageIndex(attributeNode, ObjectImage.None)
         Return attributeNode
     End Function
 
     Private Function GetAttributeNode(ByVal attribute As GDta.GDTAPersist.AbstractAttribute) As TreeNode
         Dim attributeNode As New TreeNode(String.Format("{0} ({1})", attribute.GetType.Name, attribute.Key))
         attributeNode.Tag = attribute
-        SetImageIndex(attributeNode, 0)
+        SetImageIndex(attributeNode, ObjectImage.None)
         Return attributeNode
     End Function
 
@@ -384,7 +384,7 @@ Public Class frmOrderFollowUpDetail
             title = "Order"
             gorder = CType(obj, GDTAPersist.Order)
 
-            'BS-1836 Display additional information on subscription order in OrderFollowUpDetail
+            'Display additional information on subscription order in OrderFollowUpDetail
             ' Insert of Order generic informations
             With CType(obj, GDTAPersist.Order)
                 AddProperty("Id", .Id)
@@ -414,7 +414,6 @@ Public Class frmOrderFollowUpDetail
 
                 End If
             End With
-            'End BS-1836
 
         ElseIf TypeOf (obj) Is GDta.GDTAPersist.AbstractOrderItem Then
             Dim abstractOrderItem As GDta.GDTAPersist.AbstractOrderItem
@@ -497,7 +496,7 @@ Public Class frmOrderFollowUpDetail
                     AddProperty("UID", .Unique_Id.Value)
                     AddProperty("ContractCustomer", .ContractCustomer_Code.Value & GetContractCustomerLabel(b2bContact))
                 End With
-                'MKT-222 Displaying a custom label for the group contacts
+                'Displaying a custom label for the group contacts
             ElseIf TypeOf (obj) Is GDta.GGroupContact Then
                 Dim groupContact As GDta.GGroupContact
                 title = "GroupContact"
@@ -520,9 +519,9 @@ Public Class frmOrderFollowUpDetail
                     AddProperty("LastName", .LastName.Value)
                     AddProperty("AdditionalFirstName", .AdditionalFirstName.Value)
                     AddProperty("AdditionalLastName", .AdditionalLastName.Value)
-                    AddProperty("Gender", .Gender.ToString) 'MUS-84367 The Gender of a contact is not filled neither MR nor Mrs
+                    AddProperty("Gender", .Gender.ToString)
                     AddProperty("BirthDate", GetDateString(.BirthDate.Value))
-                    AddProperty("Nationality", .Nationality.ToString) 'MUS-84368 The nationality of DTAContact is not filled
+                    AddProperty("Nationality", .Nationality.ToString)
                     AddProperty("AcceptsMailing", .AcceptsMailing.Value.ToString)
                     ' The tag marks this row as the photo row, so the context menu offers Save as
                     ' instead of Copy.
@@ -790,9 +789,8 @@ Public Class frmOrderFollowUpDetail
                     Dim b2cContact As GDta.GB2CContact = CType(TreeViewOrder.SelectedNode.Tag, GDta.GB2CContact)
                     Dim file As String = dlog.FileName
                     Dim bm As Bitmap
-                    Dim img As Byte() = b2cContact.Photo
 
-                    bm = GBasicCS.Tool.BitmapFromByteArray(img)
+                    bm = GBasicCS.Tool.BitmapFromByteArray(b2cContact.Photo)
                     bm.Save(file, ImageFormat.Jpeg)
                 Catch exc As Exception
                     Dim err As New GError
@@ -819,7 +817,7 @@ Public Class frmOrderFollowUpDetail
             Exit Sub
         End If
         Dim item As ListViewItem = ListViewProperties.SelectedItems(0)
-        Dim isImage As Boolean = TypeOf (item.Tag) Is String AndAlso CType(item.Tag, String).ToString = CONTACT_PHOTO
+        Dim isImage As Boolean = TypeOf (item.Tag) Is String AndAlso CType(item.Tag, String) = CONTACT_PHOTO
 
         SaveAsToolStripMenuItem.Visible = isImage
         CopyToolStripMenuItem.Visible = Not (isImage)
