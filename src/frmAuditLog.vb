@@ -50,10 +50,9 @@ Public Class frmAuditLog
     End Function
 
     Private Sub frmAuditLog_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        Dim KeyCode As Integer = e.KeyCode
         ' KeyPreview on the form lets F5 reach this handler whichever control has focus. A
         ' disabled refresh button blocks it.
-        If KeyCode = System.Windows.Forms.Keys.F5 And cmdRefresh.Enabled Then
+        If e.KeyCode = System.Windows.Forms.Keys.F5 And cmdRefresh.Enabled Then
             cmdRefresh.PerformClick()
         End If
     End Sub
@@ -76,32 +75,32 @@ Public Class frmAuditLog
     End Sub
 
     Private Function MakeReq() As String
-        Dim Text As String
+        Dim query As String
         Dim ColumnField As String
         Dim C1Column As C1.Win.C1TrueDBGrid.C1DataColumn
 
 
-        Text = ""
+        query = ""
         ' updTop runs from 0 to 999 in steps of 5, so the query asks for at most 999 rows; 0
         ' returns none. Example: the default of 20 gives "SELECT TOP 20".
-        Text = "SELECT TOP " & updTop.Value.ToString
-        Text = Text & " InsertDate, LogType, Service, rtrim(Partner_Code) as Partner_Code, rtrim(Contract_Code) as Contract_Code, State"
-        Text = Text & " FROM AuditLog"
+        query = "SELECT TOP " & updTop.Value.ToString
+        query = query & " InsertDate, LogType, Service, rtrim(Partner_Code) as Partner_Code, rtrim(Contract_Code) as Contract_Code, State"
+        query = query & " FROM AuditLog"
         ' "1=1" lets every following condition start with " AND ", whether or not any filter is
         ' set.
-        Text = Text & " WHERE 1=1"
+        query = query & " WHERE 1=1"
 
         ' "*" means all companies. Any other code keeps rows of that company plus rows whose
         ' Partner_CompanyCode is "?".
         If Me.cmbCompanyCode.Text <> "*" Then
-            Text &= " AND (Partner_CompanyCode" & New GBasic.GBString(Me.cmbCompanyCode.Text).VBtoSQLEgal
-            Text &= " OR Partner_CompanyCode" & GBasic.GBString.VBtoSQLEgal("?")
-            Text &= ")"
+            query &= " AND (Partner_CompanyCode" & New GBasic.GBString(Me.cmbCompanyCode.Text).VBtoSQLEgal
+            query &= " OR Partner_CompanyCode" & GBasic.GBString.VBtoSQLEgal("?")
+            query &= ")"
         End If
         ' Entries with Service = -1 count as system entries and are left out unless the box is
         ' checked.
         If Not chkDisplaySystemLog.Checked Then
-            Text &= " AND Service<>" & -1
+            query &= " AND Service<>" & CInt(GDta.GDeclaration.EContractorService.ESystem)
         End If
 
         For i As Integer = 0 To MyList.List.Columns.Count - 1
@@ -109,20 +108,20 @@ Public Class frmAuditLog
             If C1Column.FilterText.Length > 0 Then
                 Select Case i
                     Case CPARTNER, CCONTRACT, CSTATE
-                        Text = Text & " AND " & C1Column.DataField & " LIKE " & New GBasic.GBString(C1Column.FilterText).TranslateLikeCriteria(False)
+                        query = query & " AND " & C1Column.DataField & " LIKE " & New GBasic.GBString(C1Column.FilterText).TranslateLikeCriteria(False)
                     Case CLOGTYPE
                         ' The log type and service filters use the value of the dropdown's current
                         ' row, not the filter text. The dropdown must still be on the picked item
                         ' when the query is built.
-                        Text = Text & " AND " & C1Column.DataField & "=" & C1TrueDBDropdownLogType.Columns(0).Value.ToString
+                        query = query & " AND " & C1Column.DataField & "=" & C1TrueDBDropdownLogType.Columns(0).Value.ToString
                     Case CSERVICE
-                        Text = Text & " AND " & C1Column.DataField & "=" & C1TrueDBDropdownService.Columns(0).Value.ToString
+                        query = query & " AND " & C1Column.DataField & "=" & C1TrueDBDropdownService.Columns(0).Value.ToString
                 End Select
             End If
         Next i
-        Text = Text & " ORDER BY InsertDate DESC"
+        query = query & " ORDER BY InsertDate DESC"
 
-        MakeReq = Text
+        MakeReq = query
     End Function
 
     Private Function MakeFilter() As String
@@ -223,7 +222,7 @@ Public Class frmAuditLog
     Private Sub InitGrid()
         MyList.List = Me.TDBGrid1
         MyList.Req = GDta.GGDta.MakeQueryUnicode(MakeReq)
-        MyList.Init(GDta.GGDta.DSN, 5, 0.3)
+        MyList.Init(GDta.GGDta.DSN, CSTATE, 0.3)
 
         GUI.GTDBGrid.SetStandardStyle(MyList.List, True)
 
@@ -289,10 +288,10 @@ Public Class frmAuditLog
             ValueItems.Translate = True
             C1TrueDBDropdownService.Columns(0).ValueItems.Translate = True
             Dim Service As GDta.GDeclaration.EContractorService
-            For Each ServiceName As String In [Enum].GetValues(GetType(GDta.GDeclaration.EContractorService))
+            For Each ServiceValue As String In [Enum].GetValues(GetType(GDta.GDeclaration.EContractorService))
                 valueItem = New C1.Win.C1TrueDBGrid.ValueItem
-                valueItem.Value = ServiceName
-                Service = ServiceName
+                valueItem.Value = ServiceValue
+                Service = ServiceValue
                 ' The shown name is the enum member name without its first character.
                 valueItem.DisplayValue = Service.ToString.Substring(1)
                 dt.Rows.Add(dt.NewRow())
