@@ -72,13 +72,13 @@ Public Class frmContract
         Me.Text = GGlobal.UI.GetFormTitle(GDeclaration.EObjectType.EContract, webContract.Code.Value)
 
         With GGlobal.GUIGUIGlobal_definst.GU.Translator
-            cmdOK.Text = .GetGlobalMessage(5)
-            cmdCancel.Text = .GetGlobalMessage(4)
+            cmdOK.Text = .GetGlobalMessage(GUI.GDeclaration.EGGUIDglobalMessages.EcmdOK)
+            cmdCancel.Text = .GetGlobalMessage(GUI.GDeclaration.EGGUIDglobalMessages.EcmdCancel)
 
-            fraIdentification.Text = .GetGlobalMessage(38)
+            fraIdentification.Text = .GetGlobalMessage(GUI.GDeclaration.EGGUIDglobalMessages.EMMGIDENTIFICATION)
 
-            lblCode.Text = .GetGlobalMessage(9)
-            lblLabel.Text = .GetGlobalMessage(10)
+            lblCode.Text = .GetGlobalMessage(GUI.GDeclaration.EGGUIDglobalMessages.EGCode)
+            lblLabel.Text = .GetGlobalMessage(GUI.GDeclaration.EGGUIDglobalMessages.EGDescription)
 
         End With
 

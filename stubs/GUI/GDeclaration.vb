@@ -2,8 +2,7 @@
 Namespace GUI.GDeclaration
 
     ' Numbers of the global texts in the GUI catalogue (Message\GMGUI.txt, group 1). Names that
-    ' callers use for one same text share one number; callers also pass the raw numbers 4, 5, 9,
-    ' 10 and 38.
+    ' callers use for one same text share one number.
     Public Enum EGGUIDglobalMessages
         EcmdCancel = 4
         EG_GUI_Dglobal_CANCEL = 4
