@@ -39,8 +39,8 @@ Friend Class frmContractList
         Me.cmdOpen.Text = GGlobal.GUIGUIGlobal_definst.GU.Translator.GetGlobalMessage(GUI.GDeclaration.EGGUIDglobalMessages.EGOpen)
         Me.cmdPrint.Text = GGlobal.GUIGUIGlobal_definst.GU.Translator.GetGlobalMessage(GUI.GDeclaration.EGGUIDglobalMessages.EGPrint)
 
-        Me.TDBGrid1.Columns(0).Caption = GGlobal.GUIGUIGlobal_definst.GU.Translator.GetCleanMessage(GGlobal.GUIGUIGlobal_definst.GU.Translator.GetGlobalMessage(GUI.GDeclaration.EGGUIDglobalMessages.EGCode))
-        Me.TDBGrid1.Columns(1).Caption = GGlobal.GUIGUIGlobal_definst.GU.Translator.GetCleanMessage(GGlobal.GUIGUIGlobal_definst.GU.Translator.GetGlobalMessage(GUI.GDeclaration.EGGUIDglobalMessages.EGDescription))
+        Me.TDBGrid1.Columns(CCODE).Caption = GGlobal.GUIGUIGlobal_definst.GU.Translator.GetCleanMessage(GGlobal.GUIGUIGlobal_definst.GU.Translator.GetGlobalMessage(GUI.GDeclaration.EGGUIDglobalMessages.EGCode))
+        Me.TDBGrid1.Columns(CLABEL).Caption = GGlobal.GUIGUIGlobal_definst.GU.Translator.GetCleanMessage(GGlobal.GUIGUIGlobal_definst.GU.Translator.GetGlobalMessage(GUI.GDeclaration.EGGUIDglobalMessages.EGDescription))
 
     End Sub
 
@@ -61,11 +61,9 @@ Friend Class frmContractList
         Dim myCode As New GBasic.GBString
         Dim ret As Boolean
         Dim bookmark As Object
-        Dim ErrorType As GUI.GDeclaration.ETypeMessageBox
 
         ret = True
-        ErrorType = GUI.GDeclaration.ETypeMessageBox.EQuestionYesNo
-        If GUI.GMessageBox.Display(ErrorType) = MsgBoxResult.Yes Then
+        If GUI.GMessageBox.Display(GUI.GDeclaration.ETypeMessageBox.EQuestionYesNo) = MsgBoxResult.Yes Then
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             ' Stops at the first contract that cannot be found, validated or deleted. Contracts
             ' already deleted stay deleted, one error is shown, and the list is refreshed either
@@ -143,7 +141,7 @@ Friend Class frmContractList
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         ' Opens the contract on the current row, read from the Code column, not from the selection
         ' set.
-        MyCode.Value = Trim(TL.Columns(0).Text)
+        MyCode.Value = Trim(TL.Columns(CCODE).Text)
         ret = Contract.Find(GGlobal.UI.Company.Code, MyCode)
         If ret Then
             myform = New frmContract(Contract)
@@ -297,15 +295,15 @@ Friend Class frmContractList
         MyList.List = TDBGrid1
         TL = MyList.List
         MyList.Req = GDta.GGDta.MakeQueryUnicode(MakeReq)
-        MyList.Init(GDta.GGDta.DSN, 1, 0.3)
+        MyList.Init(GDta.GGDta.DSN, CLABEL, 0.3)
         TL.RecordSelectors = True
         TL.AllowRowSelect = True
-        TL.Splits(0).DisplayColumns(1).AllowSizing = False
+        TL.Splits(0).DisplayColumns(CLABEL).AllowSizing = False
         ' These DataField names must match the column names selected in MakeReq.
-        TL.Columns(0).DataField = "Code"
-        TL.Columns(1).DataField = "Label"
-        TL.Splits(0).DisplayColumns(0).Width = 50
-        TL.Splits(0).DisplayColumns(1).Width = 220
+        TL.Columns(CCODE).DataField = "Code"
+        TL.Columns(CLABEL).DataField = "Label"
+        TL.Splits(0).DisplayColumns(CCODE).Width = 50
+        TL.Splits(0).DisplayColumns(CLABEL).Width = 220
         TDBGrid1.Splits(0).FetchRowStyles = True
     End Sub
 End Class
