@@ -52,9 +52,8 @@ Implements CrystalDecisions.ReportSource.ICachedReport
 
     Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         ' Nothing leaves the cache key to the engine's default.
-        Dim key As String = Nothing 
         'The key is null by default, override GetCustomizedCacheKey to return your own custom key
-        Return key
+        Return Nothing
     End Function
     
 End Class

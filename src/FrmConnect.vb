@@ -31,7 +31,7 @@ Friend Class frmConnect
 	Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
 		Dim mObjGError As New GUI.GErrorMessage
 		Dim mOK As Boolean
-		Dim mCash As New GBasic.GBString
+		Dim mPassword As New GBasic.GBString
 		Dim mObjCashDesk As New GData.GCashDesk
 		
 		mOK = True
@@ -39,13 +39,13 @@ Friend Class frmConnect
 		'----scelta della ditta
 		UI.Company.Code.Value = GcmbCompany.Text
 		UI.Cashier.Code.Value = mskUserCode.Text
-		mCash.Value = mskPassword.Text
+		mPassword.Value = mskPassword.Text
 		
 		' Each step runs only if the previous one succeeded. On any failure GB.Error is shown and
 		' the form stays open for another try.
 		mOK = GDataGDGlobal_definst.GD.FindCompany(UI.Company.Code, UI.Company)
 		If mOK Then
-			mOK = GDataGDGlobal_definst.GD.Connect(UI.Company.Code, UI.Cashier.Code, mCash, True, UI.Cashier, mObjCashDesk)
+			mOK = GDataGDGlobal_definst.GD.Connect(UI.Company.Code, UI.Cashier.Code, mPassword, True, UI.Cashier, mObjCashDesk)
 		End If
 		If mOK Then
 			mOK = UI.Cashier.Allow("SIEI")

@@ -149,7 +149,7 @@ Public Class frmPartnerContract
         ok = ok And GGlobal.GUIGUIGlobal_definst.GU.IsFieldValid(txtClientID.Text <> "", lblClientID)
         ok = ok And GGlobal.GUIGUIGlobal_definst.GU.IsFieldValid(GcmbWebContractCode.BoundText <> "", lblWebContractCode)
 
-        ' #5119 - Keeping only the check that the password is not empty
+        ' Keeping only the check that the password is not empty
         ok = ok And GGlobal.GUIGUIGlobal_definst.GU.IsFieldValid((txtPassword.Text.Trim.Length > 0), lblPassword)
 
         cmdOK.Enabled = ok

@@ -119,7 +119,7 @@ Friend Class frmPartnerList
         Dim FrmPar As frmPartner
         Dim SCode As New GBasic.GBString
         Dim bOk As Boolean
-        Dim Top As Integer
+        Dim savedTop As Integer
 
         Cursor = Cursors.WaitCursor
 
@@ -127,13 +127,13 @@ Friend Class frmPartnerList
         bOk = PartnerTmp.Find(UI.Company.Code, SCode)
         If bOk Then
             'Move the form in order to avoid its several moves
-            Top = Me.Top
+            savedTop = Me.Top
             ' The list is moved off screen while the partner dialog is open and is restored to its
             ' saved Top once ShowDialog returns.
             Me.Top = -800000
             FrmPar = New frmPartner(PartnerTmp)
             FrmPar.ShowDialog()
-            Me.Top = Top
+            Me.Top = savedTop
 
             RefreshList()
             UpdateContext()
