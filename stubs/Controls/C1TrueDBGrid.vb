@@ -692,8 +692,7 @@ Namespace C1.Win.C1TrueDBGrid
 
         ' Moves offset rows from the given bookmark, kept within the rows.
         Public Sub MoveRelative(ByVal offset As Integer, ByVal bookmark As Integer)
-            Dim target As Integer = Math.Max(0, Math.Min(bookmark + offset, Rows.Count - 1))
-            Me.Bookmark = target
+            Me.Bookmark = Math.Max(0, Math.Min(bookmark + offset, Rows.Count - 1))
         End Sub
 
         Public Property AllowUpdate As Boolean

@@ -35,7 +35,7 @@ Namespace GBasic
             Return VBtoSQLEgal(Value)
         End Function
 
-        ' LIKE criteria from a value typed with * or ? jokers; "withEgal" adds the operator.
+        ' LIKE criteria from a value typed with * or ? jokers; withOperator puts " LIKE " before it.
         Public Function TranslateLikeCriteria(ByVal withOperator As Boolean) As String
             Dim pattern As String = Value.Replace("*", "%").Replace("?", "_")
             Return If(withOperator, " LIKE ", "") & VBtoSQL(pattern)

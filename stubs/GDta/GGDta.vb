@@ -23,8 +23,7 @@ Namespace GDta
 
         ' Opens the database of the home folder (unless open) and loads the GMGDTA catalogue.
         Public Shared Function Init() As Boolean
-            Dim file As String = GGData.DatabasePath()
-            If GDatabase.FilePath = "" AndAlso Not GDatabase.Open(file) Then Return False
+            If GDatabase.FilePath = "" AndAlso Not GDatabase.Open(GGData.DatabasePath()) Then Return False
             DSN = GDatabase.FilePath
             BaseType = GBasic.GDeclaration.EDBDriverType.eSQLServer
             Return MMessage.Init(GHome.PathOf("Message", "GMGDTA.mdb"))

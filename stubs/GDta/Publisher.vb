@@ -216,13 +216,13 @@ Namespace GDta
         Public Function PrintObjectInLanguage(ByVal catalogue As GTicketCatalogue, ByVal contractor As GContractor) As Boolean
             Return PrintCatalogue(catalogue, contractor,
                 Sub(cat, cont, lines)
-                    lines.Add("Client ID: " & CStr(cont.@ClientID) & "   Login: " & CStr(cont.@Login) & "   Password: " & CStr(cont.@Password))
+                    lines.Add("Client ID: " & cont.@ClientID & "   Login: " & cont.@Login & "   Password: " & cont.@Password)
                     For Each language As XElement In cat.Element("Languages").Elements("Language")
                         lines.Add("")
-                        lines.Add("[" & CStr(language.@Name) & "]")
+                        lines.Add("[" & language.@Name & "]")
                         For Each product As XElement In cat.Elements("Product")
-                            Dim name As XElement = product.Elements("Name").FirstOrDefault(Function(n) CStr(n.@Language) = CStr(language.@Code))
-                            lines.Add("  " & (CStr(product.@Id) & "/" & CStr(product.@ConsumerCategoryId) & "/" & CStr(product.@PriceCategoryId)).PadRight(14) & If(name Is Nothing, "", name.Value))
+                            Dim name As XElement = product.Elements("Name").FirstOrDefault(Function(n) n.@Language = language.@Code)
+                            lines.Add("  " & (product.@Id & "/" & product.@ConsumerCategoryId & "/" & product.@PriceCategoryId).PadRight(14) & If(name Is Nothing, "", name.Value))
                         Next
                     Next
                 End Sub)
@@ -232,14 +232,14 @@ Namespace GDta
         Public Function PrintDetailledCatalogue(ByVal catalogue As GTicketCatalogue, ByVal contractor As GContractor) As Boolean
             Return PrintCatalogue(catalogue, contractor,
                 Sub(cat, cont, lines)
-                    lines.Add("Partner " & CStr(cont.@Partner) & " " & CStr(cont.@Label) & ", client ID " & CStr(cont.@ClientID) & ", cash desk " & CStr(cont.@CashDesk))
+                    lines.Add("Partner " & cont.@Partner & " " & cont.@Label & ", client ID " & cont.@ClientID & ", cash desk " & cont.@CashDesk)
                     lines.Add("")
                     lines.Add("Product".PadRight(9) & "Consumer".PadRight(10) & "Price".PadRight(7) & "Ticket".PadRight(8) & "Unit".PadRight(6) & "Usage".PadRight(7) & "Price group".PadRight(13) & "Controlled")
                     For Each product As XElement In cat.Elements("Product")
-                        lines.Add(CStr(product.@Id).PadRight(9) & CStr(product.@ConsumerCategoryId).PadRight(10) & CStr(product.@PriceCategoryId).PadRight(7) & CStr(product.@Ticket).PadRight(8) &
-                                  CStr(product.@MinUnit).PadRight(6) & CStr(product.@Usage).PadRight(7) & CStr(product.@PriceGroup).PadRight(13) & CStr(product.@Controlled))
+                        lines.Add(product.@Id.PadRight(9) & product.@ConsumerCategoryId.PadRight(10) & product.@PriceCategoryId.PadRight(7) & product.@Ticket.PadRight(8) &
+                                  product.@MinUnit.PadRight(6) & product.@Usage.PadRight(7) & product.@PriceGroup.PadRight(13) & product.@Controlled)
                         For Each prop As XElement In product.Elements("Property")
-                            lines.Add("    " & CStr(prop.@Key) & " = " & prop.Value)
+                            lines.Add("    " & prop.@Key & " = " & prop.Value)
                         Next
                     Next
                     lines.Add("")
@@ -252,7 +252,7 @@ Namespace GDta
                 Dim cat As XElement = XElement.Parse(catalogue.Catalogue.Value)
                 Dim cont As XElement = XElement.Parse(contractor.Contractor.Value)
                 Dim lines As New List(Of String)
-                lines.Add("Catalogue " & CStr(cat.@Contract) & " - " & CStr(cat.@Label) & " (company " & CStr(cat.@Company) & "), published " & CStr(cat.@Published))
+                lines.Add("Catalogue " & cat.@Contract & " - " & cat.@Label & " (company " & cat.@Company & "), published " & cat.@Published)
                 body(cat, cont, lines)
                 ' The path the forms open (GLocalPath & "\Log\DTA\catalogue.txt"), spelt the same.
                 Dim file As String = If(GHome.Folder, "").TrimEnd("\"c, "/"c) & "\Log\DTA\catalogue.txt"

@@ -17,11 +17,8 @@ Namespace GUI
 
     Public Class GStatusBar
 
-        Private ReadOnly Bar As StatusBar
-
         Public Sub New(ByVal bar As StatusBar)
-            Me.Bar = bar
-            Me.Bar.Text = ""
+            bar.Text = ""
         End Sub
 
     End Class
