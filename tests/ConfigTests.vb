@@ -283,7 +283,7 @@ Public Class ConfigTests
     End Sub
     ' A published ticket of K7 (price group AD), its 370 properties (D domain, C consumer, V validity),
     ' whether the access control knows who controls it, and its configuration answer (Nothing: none).
-    Private Shared Sub Publish(ByVal ticket As String, ByVal usage As Integer, ByVal controlled As Boolean, ByVal properties As String, ByVal controlData As Boolean, ByVal answer As String)
+    Private Shared Sub AddPublishedTicket(ByVal ticket As String, ByVal usage As Integer, ByVal controlled As Boolean, ByVal properties As String, ByVal controlData As Boolean, ByVal answer As String)
         GDatabase.Execute("INSERT INTO PublishedTicket (InternalRef, CompanyCode, Partner_CompanyCode, Partner_Code, Contract_CompanyCode, Contract_Code, TicketCompanyCode, TicketCode, TicketUsage, PriceGroupCompanyCode, PriceGroupCode, IsControlled) " &
                           "VALUES (@p0, 'C7', 'C7', 'P7', 'C7', 'K7', 'C7', @p1, @p2, 'C7', 'AD', @p3)", "C7-" & ticket, ticket, usage, If(controlled, 1, 0))
         For Each key As Char In properties
@@ -312,9 +312,9 @@ Public Class ConfigTests
     ' count in the status bar; without connection to the access control, its one row.
     <Fact> Public Sub CheckListsTicketsWithProblems()
         GDatabase.Execute("INSERT INTO G370WebCashDesk (CompanyCode, ContractorId, ClientID, CashDeskId) VALUES ('C7', 107, '7001', -1)")
-        Publish("DAY", 1, True, "DCV", True, "0")
-        Publish("WEEK", 6, True, "DCV", True, "5")
-        Publish("FREE", 1, False, "", False, Nothing)
+        AddPublishedTicket("DAY", 1, True, "DCV", True, "0")
+        AddPublishedTicket("WEEK", 6, True, "DCV", True, "5")
+        AddPublishedTicket("FREE", 1, False, "", False, Nothing)
         Dim main As New frmMain
         main.Show()
         Assert.False(main.mnuCheckParam.Enabled)
@@ -357,7 +357,7 @@ Public Class ConfigTests
     <InlineData("DCV", True, "7001", "0", "")>
     Public Sub CheckRowPerProblem(ByVal properties As String, ByVal controlData As Boolean, ByVal clientId As String, ByVal answer As String, ByVal message As String)
         GDatabase.Execute("INSERT INTO G370WebCashDesk (CompanyCode, ContractorId, ClientID, CashDeskId) VALUES ('C7', 107, @p0, -1)", clientId)
-        Publish("DAY", 1, True, properties, controlData, answer)
+        AddPublishedTicket("DAY", 1, True, properties, controlData, answer)
         Dim check As New frmCheck370
         check.Show()
         Dim status As String = Nothing

@@ -312,11 +312,11 @@ Public Class PartnersTests
     End Sub
 
     ' Yes to the question, the answer to the delete list (whose objects go to linked).
-    Private Shared Function DeleteList(ByVal answer_ As DialogResult, ByVal linked As List(Of String)) As Func(Of Form, DialogResult)
+    Private Shared Function DeleteList(ByVal answer As DialogResult, ByVal linked As List(Of String)) As Func(Of Form, DialogResult)
         Return Function(f)
                    If f.Name <> "GDeleteList" Then Return DialogResult.Yes
                    linked.AddRange(CType(f.Controls("lstObjects"), ListBox).Items.Cast(Of String)())
-                   Return answer_
+                   Return answer
                End Function
     End Function
 

@@ -11,8 +11,7 @@ Public Class TestHome
     Private Shared Function Prepare() As String
         Dim repo As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
         Dim home As String = Path.Combine(Path.GetTempPath(), "guidta-test-" & Process.GetCurrentProcess().Id)
-        Dim prep As Process = Process.Start(New ProcessStartInfo("bash", """" & Path.Combine(repo, "stubs", "make-home.sh") & """ """ & home & """") With {.UseShellExecute = False})
-        prep.WaitForExit()
+        Process.Start(New ProcessStartInfo("bash", """" & Path.Combine(repo, "stubs", "make-home.sh") & """ """ & home & """") With {.UseShellExecute = False}).WaitForExit()
         Environment.SetEnvironmentVariable("GUIDTA_HOME", home)
         GUIDta.GGlobal.UI = New GUIDta.GGUIDTA
         GUIDta.GGlobal.UI.RunningMode = GUIDta.GGUIDTA.RunningModeEnum.Configuration
