@@ -173,6 +173,7 @@ Public Class frm370WebCashDesk
     End Sub
 
     Private Sub txtContractorId_Change(Sender As Object, e As GXNumeric.GNumeric.ChangeEventArgs) Handles txtContractorId.Change
+        UpdateContext()
         modify = True
     End Sub
 

@@ -397,7 +397,7 @@ Friend Class frmConfig
                     issuer = .IssuerId
                     receiver = .ReceiverId
                     ' nn is the VB6 minute token.
-                    mskDayChange.Text = VB6.Format(.DayChange, "hh:nn")
+                    mskDayChange.Text = VB6.Format(.DayChange.Value, "hh:nn")
                 End With
             Case GDta.GDeclaration.EControlType.ControlNone
         End Select
@@ -554,7 +554,7 @@ Friend Class frmConfig
         cmdDeleteACWebCashDesk.Enabled = webCashDeskList.Count > 0
         cmdOpenACWebCashDesk.Enabled = webCashDeskList.Count > 0
 
-        cmdAddManufacturer.Enabled = (IsFlexSpaceEnabled)
+        cmdAddManufacturer.Enabled = IsFlexSpaceEnabled AndAlso lstManufacturerList.SelectedIndex <> -1
 
         cmdSearch.Enabled = AllowUpd
         mskLogo.Enabled = AllowUpd

@@ -107,7 +107,6 @@ Public Class ConfigTests
 
     Private Shared Sub FillDesk(ByVal desk As frm370WebCashDesk, ByVal values As String)
         Dim v() As String = values.Split(";"c)
-        desk.txtContractorId.Text = v(0)
         desk.txtClientID.Text = v(1)
         desk.txtUserName.Text = v(2)
         desk.txtPassword.Text = v(3)
@@ -117,6 +116,8 @@ Public Class ConfigTests
         ' Cash desk "": the web shop; "-": a cash desk left empty.
         desk.chkWebShop.Checked = v(7) = ""
         If v(7) <> "" Then desk.txtCashDesk.Text = v(7).Trim("-"c)
+        ' Last, so that its own change must update OK.
+        desk.txtContractorId.Text = v(0)
     End Sub
 
     ' As a user without administration, the dialog saves the sale and payment settings, warnings,
@@ -199,7 +200,10 @@ Public Class ConfigTests
         form.mskSaleTimeLimit.Text = timeLimit
         If flexspace AndAlso enabled Then
             form.SSTab.SelectedTab = form.TabPageManufacturer
+            ' Add does nothing while no manufacturer is selected: before the first pick and after it.
+            form.cmdAddManufacturer.PerformClick()
             form.lstManufacturerList.SelectedIndex = 0
+            form.cmdAddManufacturer.PerformClick()
             form.cmdAddManufacturer.PerformClick()
         End If
         Assert.Equal(enabled, form.cmdOK.Enabled)
@@ -242,6 +246,7 @@ Public Class ConfigTests
     <InlineData("107;7001;web7;;TS7;POS7;POS7;", True)>
     <InlineData("107;7001;web7;pw7;TS7;POS7;POS7;3", True)>
     <InlineData("107;7001;web7;pw7;TS7;POS7;POS7;-", False)>
+    <InlineData(";7001;web7;pw7;TS7;POS7;POS7;", False)>
     <InlineData("107;;web7;pw7;TS7;POS7;POS7;", False)>
     <InlineData("107;7001;;pw7;TS7;POS7;POS7;", False)>
     <InlineData("107;7001;web7;pw7;;POS7;POS7;", False)>

@@ -5,8 +5,6 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
     Public Module Support
 
         Public Function Format(ByVal expression As Object, Optional ByVal style As String = "") As String
-            ' A date value object (the HS2 day change) formats as its date.
-            If TypeOf expression Is GBasic.GBDate Then expression = DirectCast(expression, GBasic.GBDate).Value
             If style.IndexOf("@"c) >= 0 Then
                 ' "@" holds one character; "!" fills the placeholders from the left.
                 Dim width As Integer = style.Length - style.Replace("@", "").Length
