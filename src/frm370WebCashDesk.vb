@@ -98,7 +98,7 @@ Public Class frm370WebCashDesk
         valid = valid And GUIGUIGlobal_definst.GU.IsFieldValid(txtTicketSellerName.Text <> "", lblTicketSellerName)
         valid = valid And GUIGUIGlobal_definst.GU.IsFieldValid(txtPointOfSaleName.Text <> "", lblPointOfSaleName)
         If Not chkWebShop.Checked Then
-            valid = valid And GUIGUIGlobal_definst.GU.IsFieldValid(txtCashDesk.Text <> "", lblCashDesk)
+            valid = valid And GUIGUIGlobal_definst.GU.IsFieldValid(IsNumeric(txtCashDesk.Text), lblCashDesk)
         End If
         cmdOK.Enabled = valid
     End Sub

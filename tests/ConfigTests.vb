@@ -240,12 +240,13 @@ Public Class ConfigTests
     End Sub
 
     ' The web cash desk dialog: each required field (the cash desk only when it is not the web shop)
-    ' keeps OK disabled while it is empty.
+    ' keeps OK disabled while it is empty, and the cash desk while it is not a number.
     <Theory>
     <InlineData("107;7001;web7;pw7;TS7;POS7;POS7;", True)>
     <InlineData("107;7001;web7;;TS7;POS7;POS7;", True)>
     <InlineData("107;7001;web7;pw7;TS7;POS7;POS7;3", True)>
     <InlineData("107;7001;web7;pw7;TS7;POS7;POS7;-", False)>
+    <InlineData("107;7001;web7;pw7;TS7;POS7;POS7;A1", False)>
     <InlineData(";7001;web7;pw7;TS7;POS7;POS7;", False)>
     <InlineData("107;;web7;pw7;TS7;POS7;POS7;", False)>
     <InlineData("107;7001;;pw7;TS7;POS7;POS7;", False)>
